@@ -1,0 +1,86 @@
+Imports System.Data.SqlClient
+Imports System.Web.Http
+
+Public Class Solicitudes_Estatus
+    Inherits ApiController
+    Private _id As Integer
+    Private _nombre As String
+    Private _descripcion As String
+    Private _activo As Boolean
+
+    Property id As Integer
+        Get
+            Return _id
+        End Get
+        Set(ByVal value As Integer)
+            _id = value
+        End Set
+    End Property
+
+    Property nombre As String
+        Get
+            Return _nombre
+        End Get
+        Set(ByVal value As String)
+            _nombre = value
+        End Set
+    End Property
+
+    Property descripcion As String
+        Get
+            Return _descripcion
+        End Get
+        Set(ByVal value As String)
+            _descripcion = value
+        End Set
+    End Property
+    Property activo As Boolean
+        Get
+            Return _activo
+        End Get
+        Set(ByVal value As Boolean)
+            _activo = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Because every parameter is optional, the type can be created with no arguments, which leaves
+    ''' it inactive.
+    ''' </summary>
+    Public Sub New(Optional intid As Integer = 0, Optional strNombre As String = Nothing, Optional strDescripcion As String = Nothing, Optional bitActivo As Boolean = False)
+        _id = intid
+        _nombre = strNombre
+        _descripcion = strDescripcion
+        _activo = bitActivo
+    End Sub
+
+    Public Function listarEstatusSolctd(Optional Activos As Integer = 0) As List(Of Solicitudes_Estatus)
+        Dim dt_Lista As Data.DataTable = New Data.DataTable
+        Dim _listEstatusSolctd As New List(Of Solicitudes_Estatus)
+        Dim sqlcmd As SqlCommand = New SqlCommand("sp_ListEstatusSolctd_QV")
+        Dim dr As SqlDataReader = Nothing
+        Try
+            sqlcmd.CommandType = CommandType.StoredProcedure
+            sqlcmd.Parameters.AddWithValue("@ACTIVOS", Activos)
+            sqlcmd.Connection = New SqlConnection("Data Source=db-server.example;Initial Catalog=QVTA_FV;User ID=app_user;Password=YOUR_PASSWORD")
+            sqlcmd.Connection.Open()
+            dr = sqlcmd.ExecuteReader()
+
+            While dr.Read()
+                ' The procedure's result must expose id_LineaProducto, Nombre, Descripcion and
+                ' Activo, or the call returns Nothing. Empty or NULL text becomes "-". A NULL
+                ' Activo fails Boolean conversion with the same result.
+                _listEstatusSolctd.Add(New Solicitudes_Estatus(CInt(dr("id_LineaProducto")), IIf(dr("Nombre").ToString() = "", "-", dr("Nombre")),
+                                      IIf(dr("Descripcion").ToString() = "", "-", dr("Descripcion")), IIf(dr("Activo").ToString() = "", "-", dr("Activo"))))
+            End While
+            dr.Close()
+            sqlcmd.Connection.Close()
+
+        Catch ex As Exception
+            _listEstatusSolctd = Nothing
+            Return _listEstatusSolctd
+        End Try
+        Return _listEstatusSolctd
+    End Function
+
+End Class
