@@ -264,7 +264,7 @@ Public Class index
             str = String.Concat("fs=", Today.Date.ToString, "&tp=", strNacInternac, " - ", strTipoIda, "&og=", lstCiudadOrigenID.SelectedItem.Text, "&dn=", lstCiudadDestinoID.SelectedItem.Text, "&fi=", date_vuelo.Value, "&fv=", date_vueloVueltaID.Value, "&cl=", lstClaseID.SelectedItem.Text, "&la=", lstLaID.SelectedItem.Text)
             ' Response.Redirect ends the current response here, so nothing after it runs on
             ' success.
-            Response.Redirect("Confirm_Tkt" & "?" & str)
+            Response.Redirect("Confim_Tkt.aspx" & "?" & str)
 
         Else
             MsgBox("Hubo un Error.")

@@ -4,8 +4,8 @@ Public Class login
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Any True value in this session key sends the user straight to the index page, so the
         ' form below is only reachable while it is unset or False.
-        If Session("bitLogin") = True Then
-            Response.Redirect("index.aspx")
+        If Session(_ses_userBitLogin) = True Then
+            Response.Redirect("~/index.aspx")
         Else
 
         End If
@@ -27,10 +27,37 @@ Public Class login
                 sNombre = dt_con.Rows(0).Item(7).ToString()
                 sEmpresa = dt_con.Rows(0).Item(13).ToString()
                 sRepLegal = dt_con.Rows(0).Item(15).ToString()
+                Call CargarSesion(dt_con.Rows(0), sNombre, sEmpresa, sRepLegal)
+                Response.Redirect("~/index.aspx")
+            Else
+                form1.Controls.Add(New LiteralControl(New Funciones().Alerts(TIPO_ALERTS.FALLA, _alertLogin_ErrorA)))
             End If
         Else
-
+            form1.Controls.Add(New LiteralControl(New Funciones().Alerts(TIPO_ALERTS.FALLA, _alertLogin_ErrorB)))
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Fills the session keys that every page reads from the user's row of sp_ListUserB2C.
+    ''' </summary>
+    Sub CargarSesion(dr As DataRow, sNombre As String, sEmpresa As String, sRepLegal As String)
+        Session(_ses_userBitLogin) = True
+        Session(_ses_userId) = dr("id_User")
+        Session(_ses_userIdCliente) = dr("id_Cliente")
+        Session(_ses_userIdCorp) = dr("id_Corp")
+        Session(_ses_userRegistro) = dr("Registro").ToString()
+        Session(_ses_userActivo) = dr("Activo")
+        Session(_ses_userNombre) = dr("Nombre").ToString()
+        Session(_ses_userApellido) = dr("Apellido").ToString()
+        Session(_ses_userFullName) = sNombre
+        Session(_ses_userEmail1) = dr("Email_Corp1").ToString()
+        Session(_ses_userEmail2) = dr("Email_Corp2").ToString()
+        Session(_ses_userCodEmpl) = dr("Cod_Empleado").ToString()
+        Session(_ses_userCC) = dr("Centro_Costo").ToString()
+        Session(_ses_userCargo) = dr("Cargo").ToString()
+        Session(_ses_userCedula) = dr("Cedula").ToString()
+        Session(_ses_userCorp) = sEmpresa
+        Session(_ses_userCorpRs) = sRepLegal
     End Sub
 End Class

@@ -20,7 +20,7 @@ Partial Public Class registro
     '''Campo generado automáticamente.
     '''Para modificarlo, mueva la declaración del campo del archivo del diseñador al archivo de código subyacente.
     '''</remarks>
-    Protected WithEvents inpEmailID As Global.System.Web.UI.HtmlControls.HtmlInputGenericControl
+    Protected WithEvents inpEmailID As Global.System.Web.UI.HtmlControls.HtmlInputText
 
     '''<summary>
     '''Control inpMstryID.
