@@ -1,0 +1,100 @@
+Imports System.Text.RegularExpressions
+
+''' <summary>Flight requests: the request page, its confirmation, the list, the detail and the proposal.</summary>
+Public Class BoleteriaTests
+    Private Const Pagina As String = "Servicios/Boleteria/solicitud_boleteria.aspx"
+
+    Private Shared Function Campos(ParamArray pares As String()) As Dictionary(Of String, String)
+        Dim d As New Dictionary(Of String, String)
+        For i As Integer = 0 To pares.Length - 1 Step 2
+            d(pares(i)) = pares(i + 1)
+        Next
+        Return d
+    End Function
+
+    Private Shared Function Alerta(web As WebSession) As String
+        Return Regex.Match(web.Html, "<strong>Error!</strong>([^<]*)").Groups(1).Value
+    End Function
+
+    ''' <summary>Makes a complete request; returns its id from the confirmation's address.</summary>
+    Private Shared Function Solicitar(web As WebSession) As Integer
+        web.Get(Pagina)
+        web.Post("grvPaxID$ctl02$lstPaxID", Campos("grvPaxID$ctl02$lstPaxID", "1"))
+        web.Post("btnAdPaxID", Campos("btnAdPaxID", "Agregar pasajero"))
+        web.Post("grvPaxID$ctl03$lstPaxID", Campos("grvPaxID$ctl03$lstPaxID", "2"))
+        web.Post("grvPaxID", Campos("__EVENTARGUMENT", "Delete$1"))
+        Assert.DoesNotContain("grvPaxID$ctl03$lstPaxID", web.Html)
+        web.Post("btnAdPaxID", Campos("btnAdPaxID", "Agregar pasajero"))
+        web.Post("grvPaxID$ctl03$lstPaxID", Campos("grvPaxID$ctl03$lstPaxID", "3", "grvPaxID$ctl03$lstTipoAsntoID", "2"))
+        Assert.Equal("ana.martinez@norterio.example", WebSession.Fields(web.Html)("grvPaxID$ctl03$txtEmailPaxID"))
+        web.Post("btnRegSlctdID", Campos("lstTipoID", "1", "hfCdadOrgnID", "1", "hfCdadDstnID", "2", "inpFecIdaNacID", "2027-03-01",
+                                         "inpFecVltaNacID", "2027-03-10", "chk_adc03ID", "3", "lstClaseID", "1", "lstLaID", "1", "lstMotivoFlightID", "1"))
+        Assert.EndsWith("/solicitud_confirm.aspx", web.Url.AbsolutePath)
+        Return CInt(web.Url.Query.Replace("?is=", ""))
+    End Function
+
+    <Fact>
+    Public Sub GetAeropuertos_AnswersTheAirportsOfTheCity()
+        Dim web As WebSession = WebSession.LoggedIn()
+        Assert.Equal("{""d"":[""Venezuela Maracaibo, Aeropuerto Internacional La Chinita-2"",""España Madrid, Aeropuerto Adolfo Suárez Madrid-Barajas-7""]}",
+                     web.PageMethod(Pagina & "/GetAeropuertos", "Ma"))
+    End Sub
+
+    <Fact>
+    Public Sub Request_IsStoredWithPassengersExtrasAndMail()
+        Dim web As WebSession = WebSession.LoggedIn()
+        Dim id As Integer = Solicitar(web)
+        Assert.Contains("Tipo Nacional Origen Caracas - Aeropuerto Internacional Simón Bolívar Destino Maracaibo - Aeropuerto Internacional La Chinita " &
+                        "Clase Económica Fecha de solicitud " & Date.Today.ToString("dd/M/yyyy") & " Fecha de ida 01/3/2027 Fecha de regreso 10/3/2027 Aerolínea Avior Motivo Negocios", web.Text)
+        Assert.Contains("Pasajeros María González maria.gonzalez@norterio.example Ana Martínez ana.martinez@norterio.example Adicionales Equipaje adicional Asistencia en viaje", web.Text)
+        Assert.Equal(1, WebSession.Correos("Registro de solicitud", "N° Solicitud: " & id & "<"))
+    End Sub
+
+    <Fact>
+    Public Sub Request_ShowsEachValidationMessage()
+        Dim web As WebSession = WebSession.LoggedIn()
+        web.Get(Pagina)
+        web.Post("btnRegSlctdID", Campos("lstTipoID", "0"))
+        Assert.Equal("Debe seleccionar el tipo de vuelo.", Alerta(web))
+        web.Post("btnRegSlctdID", Campos("lstTipoID", "1", "hfCdadOrgnID", "1", "hfCdadDstnID", "1"))
+        Assert.Equal("El origen y el destino no pueden ser el mismo.", Alerta(web))
+        web.Post("btnRegSlctdID", Campos("hfCdadDstnID", "2", "inpFecIdaNacID", "2027-03-10", "inpFecVltaNacID", "2027-03-01"))
+        Assert.Equal("La fecha de vuelta no puede ser anterior a la fecha de ida.", Alerta(web))
+        web.Post("btnRegSlctdID", Campos("tipoRuta", "inpIdaNacID", "inpFecIdaNacID", "", "inpFecVltaNacID", ""))
+        Assert.Equal("Debe seleccionar una fecha de ida.", Alerta(web))
+    End Sub
+
+    <Fact>
+    Public Sub List_ShowsTheRequestAndOpensItsDetail()
+        Dim web As WebSession = WebSession.LoggedIn()
+        Dim id As Integer = Solicitar(web)
+        web.Get("Servicios/Boleteria/listView_slctd.aspx")
+        Dim filas As String() = Regex.Matches(web.Html, "<tr>\s*<td>(\d+)</td>").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToArray()
+        Assert.Contains(id.ToString(), filas)
+        Assert.Contains("Solicitudes de boletos ( " & filas.Length & " )", web.Text)
+        web.Post("grvSlctdTktID", Campos("__EVENTARGUMENT", "Detalle_Rsva$" & Array.IndexOf(filas, id.ToString())))
+        Assert.Equal("/Servicios/Boleteria/solicitud_detalle.aspx?id=" & id, web.Url.PathAndQuery)
+    End Sub
+
+    <Fact>
+    Public Sub Detail_MarksASentRequestReceivedWithItsMail()
+        Dim web As WebSession = WebSession.LoggedIn()
+        Dim id As Integer = Solicitar(web)
+        web.Get("Servicios/Boleteria/solicitud_detalle.aspx?id=" & id)
+        Assert.Contains("Estatus Recibida", web.Text)
+        Assert.Contains("Ruta: Caracas a Maracaibo | Ida: 01/3/2027 | Regreso: 10/3/2027", web.Text)
+        Assert.Contains("Ana Martínez Correo ana.martinez@norterio.example Cargo Coordinadora Código Empleado E-003", web.Text)
+        Assert.Equal(1, WebSession.Correos("Actualización de solicitud", "N° Solicitud: " & id & "<"))
+        ' Once received, opening it again sends no other mail.
+        web.Get("Servicios/Boleteria/solicitud_detalle.aspx?id=" & id)
+        Assert.Equal(1, WebSession.Correos("Actualización de solicitud", "N° Solicitud: " & id & "<"))
+    End Sub
+
+    <Fact>
+    Public Sub Proposal_Opens()
+        Dim web As WebSession = WebSession.LoggedIn()
+        web.Get("Servicios/Boleteria/propuesta_detalle.aspx?id=1")
+        Assert.Contains("Propuesta de boletos", web.Text)
+    End Sub
+
+End Class
