@@ -63,6 +63,15 @@ Public Class AccountTests
     End Sub
 
     <Fact>
+    Public Sub LoginPage_IsServedWithItsFields()
+        Dim web As New WebSession()
+        web.Get("Account/login.aspx")
+        Assert.Contains("name=""inpEmailID""", web.Html)
+        Assert.Contains("name=""inpmstryID"" id=""inpmstryID"" type=""password""", web.Html)
+        Assert.Contains("id=""btnLoginID""", web.Html)
+    End Sub
+
+    <Fact>
     Public Sub LostPassword_OpensWithItsEmailField()
         Dim web As New WebSession()
         web.Get("Account/lostpassword.aspx")

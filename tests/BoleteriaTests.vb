@@ -4,30 +4,18 @@ Imports System.Text.RegularExpressions
 Public Class BoleteriaTests
     Private Const Pagina As String = "Servicios/Boleteria/solicitud_boleteria.aspx"
 
-    Private Shared Function Campos(ParamArray pares As String()) As Dictionary(Of String, String)
-        Dim d As New Dictionary(Of String, String)
-        For i As Integer = 0 To pares.Length - 1 Step 2
-            d(pares(i)) = pares(i + 1)
-        Next
-        Return d
-    End Function
-
-    Private Shared Function Alerta(web As WebSession) As String
-        Return Regex.Match(web.Html, "<strong>Error!</strong>([^<]*)").Groups(1).Value
-    End Function
-
     ''' <summary>Makes a complete request; returns its id from the confirmation's address.</summary>
     Private Shared Function Solicitar(web As WebSession) As Integer
         web.Get(Pagina)
-        web.Post("grvPaxID$ctl02$lstPaxID", Campos("grvPaxID$ctl02$lstPaxID", "1"))
-        web.Post("btnAdPaxID", Campos("btnAdPaxID", "Agregar pasajero"))
-        web.Post("grvPaxID$ctl03$lstPaxID", Campos("grvPaxID$ctl03$lstPaxID", "2"))
-        web.Post("grvPaxID", Campos("__EVENTARGUMENT", "Delete$1"))
+        web.Post("grvPaxID$ctl02$lstPaxID", WebSession.Campos("grvPaxID$ctl02$lstPaxID", "1"))
+        web.Post("btnAdPaxID", WebSession.Campos("btnAdPaxID", "Agregar pasajero"))
+        web.Post("grvPaxID$ctl03$lstPaxID", WebSession.Campos("grvPaxID$ctl03$lstPaxID", "2"))
+        web.Post("grvPaxID", WebSession.Campos("__EVENTARGUMENT", "Delete$1"))
         Assert.DoesNotContain("grvPaxID$ctl03$lstPaxID", web.Html)
-        web.Post("btnAdPaxID", Campos("btnAdPaxID", "Agregar pasajero"))
-        web.Post("grvPaxID$ctl03$lstPaxID", Campos("grvPaxID$ctl03$lstPaxID", "3", "grvPaxID$ctl03$lstTipoAsntoID", "2"))
+        web.Post("btnAdPaxID", WebSession.Campos("btnAdPaxID", "Agregar pasajero"))
+        web.Post("grvPaxID$ctl03$lstPaxID", WebSession.Campos("grvPaxID$ctl03$lstPaxID", "3", "grvPaxID$ctl03$lstTipoAsntoID", "2"))
         Assert.Equal("ana.martinez@norterio.example", WebSession.Fields(web.Html)("grvPaxID$ctl03$txtEmailPaxID"))
-        web.Post("btnRegSlctdID", Campos("lstTipoID", "1", "hfCdadOrgnID", "1", "hfCdadDstnID", "2", "inpFecIdaNacID", "2027-03-01",
+        web.Post("btnRegSlctdID", WebSession.Campos("lstTipoID", "1", "hfCdadOrgnID", "1", "hfCdadDstnID", "2", "inpFecIdaNacID", "2027-03-01",
                                          "inpFecVltaNacID", "2027-03-10", "chk_adc03ID", "3", "lstClaseID", "1", "lstLaID", "1", "lstMotivoFlightID", "1"))
         Assert.EndsWith("/solicitud_confirm.aspx", web.Url.AbsolutePath)
         Return CInt(web.Url.Query.Replace("?is=", ""))
@@ -54,14 +42,14 @@ Public Class BoleteriaTests
     Public Sub Request_ShowsEachValidationMessage()
         Dim web As WebSession = WebSession.LoggedIn()
         web.Get(Pagina)
-        web.Post("btnRegSlctdID", Campos("lstTipoID", "0"))
-        Assert.Equal("Debe seleccionar el tipo de vuelo.", Alerta(web))
-        web.Post("btnRegSlctdID", Campos("lstTipoID", "1", "hfCdadOrgnID", "1", "hfCdadDstnID", "1"))
-        Assert.Equal("El origen y el destino no pueden ser el mismo.", Alerta(web))
-        web.Post("btnRegSlctdID", Campos("hfCdadDstnID", "2", "inpFecIdaNacID", "2027-03-10", "inpFecVltaNacID", "2027-03-01"))
-        Assert.Equal("La fecha de vuelta no puede ser anterior a la fecha de ida.", Alerta(web))
-        web.Post("btnRegSlctdID", Campos("tipoRuta", "inpIdaNacID", "inpFecIdaNacID", "", "inpFecVltaNacID", ""))
-        Assert.Equal("Debe seleccionar una fecha de ida.", Alerta(web))
+        web.Post("btnRegSlctdID", WebSession.Campos("lstTipoID", "0"))
+        Assert.Equal("Debe seleccionar el tipo de vuelo.", web.Alerta)
+        web.Post("btnRegSlctdID", WebSession.Campos("lstTipoID", "1", "hfCdadOrgnID", "1", "hfCdadDstnID", "1"))
+        Assert.Equal("El origen y el destino no pueden ser el mismo.", web.Alerta)
+        web.Post("btnRegSlctdID", WebSession.Campos("hfCdadDstnID", "2", "inpFecIdaNacID", "2027-03-10", "inpFecVltaNacID", "2027-03-01"))
+        Assert.Equal("La fecha de vuelta no puede ser anterior a la fecha de ida.", web.Alerta)
+        web.Post("btnRegSlctdID", WebSession.Campos("tipoRuta", "inpIdaNacID", "inpFecIdaNacID", "", "inpFecVltaNacID", ""))
+        Assert.Equal("Debe seleccionar una fecha de ida.", web.Alerta)
     End Sub
 
     <Fact>
@@ -69,10 +57,10 @@ Public Class BoleteriaTests
         Dim web As WebSession = WebSession.LoggedIn()
         Dim id As Integer = Solicitar(web)
         web.Get("Servicios/Boleteria/listView_slctd.aspx")
-        Dim filas As String() = Regex.Matches(web.Html, "<tr>\s*<td>(\d+)</td>").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToArray()
+        Dim filas As String() = web.Ids
         Assert.Contains(id.ToString(), filas)
         Assert.Contains("Solicitudes de boletos ( " & filas.Length & " )", web.Text)
-        web.Post("grvSlctdTktID", Campos("__EVENTARGUMENT", "Detalle_Rsva$" & Array.IndexOf(filas, id.ToString())))
+        web.Post("grvSlctdTktID", WebSession.Campos("__EVENTARGUMENT", "Detalle_Rsva$" & Array.IndexOf(filas, id.ToString())))
         Assert.Equal("/Servicios/Boleteria/solicitud_detalle.aspx?id=" & id, web.Url.PathAndQuery)
     End Sub
 

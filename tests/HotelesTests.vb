@@ -4,14 +4,6 @@ Imports System.Text.RegularExpressions
 Public Class HotelesTests
     Private Const Pagina As String = "Servicios/Hoteles/solicitud_reserva.aspx"
 
-    Private Shared Function Campos(ParamArray pares As String()) As Dictionary(Of String, String)
-        Dim d As New Dictionary(Of String, String)
-        For i As Integer = 0 To pares.Length - 1 Step 2
-            d(pares(i)) = pares(i + 1)
-        Next
-        Return d
-    End Function
-
     Private Shared Function Opciones(web As WebSession, lista As String) As String
         Return Regex.Match(web.Html, "<select name=""" & lista & """.*?</select>", RegexOptions.Singleline).Value
     End Function
@@ -19,12 +11,12 @@ Public Class HotelesTests
     ''' <summary>Requests Madrid's Hotel Gran Vía for two guests; returns the id from the confirmation's address.</summary>
     Private Shared Function Solicitar(web As WebSession) As Integer
         web.Get(Pagina)
-        web.Post("chkIntrnalID", Campos("chkIntrnalID", "on", "chkNcnalID", Nothing))
-        web.Post("lstCiudadxHotelID", Campos("lstCiudadxHotelID", "Madrid"))
-        web.Post("grvHuespedID$ctl02$lstHuespedID", Campos("grvHuespedID$ctl02$lstHuespedID", "2", "grvHuespedID$ctl02$lstTipoHabtID", "2"))
-        web.Post("btnAdHuespedID", Campos("btnAdHuespedID", "Agregar huésped"))
-        web.Post("grvHuespedID$ctl03$lstHuespedID", Campos("grvHuespedID$ctl03$lstHuespedID", "4", "grvHuespedID$ctl03$lstTipoHabtID", "3"))
-        web.Post("btnRegSlctdID", Campos("date_from", "2027-04-01", "date_to", "2027-04-05", "lstHotelxCiudadID", "6", "chk_adc05ID", "5", "txtObservacionesID", "Piso alto"))
+        web.Post("chkIntrnalID", WebSession.Campos("chkIntrnalID", "on", "chkNcnalID", Nothing))
+        web.Post("lstCiudadxHotelID", WebSession.Campos("lstCiudadxHotelID", "Madrid"))
+        web.Post("grvHuespedID$ctl02$lstHuespedID", WebSession.Campos("grvHuespedID$ctl02$lstHuespedID", "2", "grvHuespedID$ctl02$lstTipoHabtID", "2"))
+        web.Post("btnAdHuespedID", WebSession.Campos("btnAdHuespedID", "Agregar huésped"))
+        web.Post("grvHuespedID$ctl03$lstHuespedID", WebSession.Campos("grvHuespedID$ctl03$lstHuespedID", "4", "grvHuespedID$ctl03$lstTipoHabtID", "3"))
+        web.Post("btnRegSlctdID", WebSession.Campos("date_from", "2027-04-01", "date_to", "2027-04-05", "lstHotelxCiudadID", "6", "chk_adc05ID", "5", "txtObservacionesID", "Piso alto"))
         Assert.EndsWith("/reserva_confirm.aspx", web.Url.AbsolutePath)
         Return CInt(web.Url.Query.Replace("?is=", ""))
     End Function
@@ -34,10 +26,10 @@ Public Class HotelesTests
         Dim web As WebSession = WebSession.LoggedIn()
         web.Get(Pagina)
         Assert.Contains(">Hotel Tamanaco<", Opciones(web, "lstHotelxCiudadID"))
-        web.Post("chkIntrnalID", Campos("chkIntrnalID", "on", "chkNcnalID", Nothing))
+        web.Post("chkIntrnalID", WebSession.Campos("chkIntrnalID", "on", "chkNcnalID", Nothing))
         Assert.Contains(">Bogot&#225;<", Opciones(web, "lstCiudadxHotelID"))
         Assert.DoesNotContain(">Caracas<", Opciones(web, "lstCiudadxHotelID"))
-        web.Post("lstCiudadxHotelID", Campos("lstCiudadxHotelID", "Miami"))
+        web.Post("lstCiudadxHotelID", WebSession.Campos("lstCiudadxHotelID", "Miami"))
         Dim hoteles As String = Opciones(web, "lstHotelxCiudadID")
         Assert.Contains(">Hotel Bayfront<", hoteles)
         Assert.DoesNotContain("Tamanaco", hoteles)
@@ -59,8 +51,8 @@ Public Class HotelesTests
         web.Get(Pagina)
         For Each caso In {({"", ""}, "Debe llenar el checkin."), ({"2027-04-01", ""}, "Debe llenar el checkOut."),
                           ({"2027-04-05", "2027-04-01"}, "La fecha checkin no puede ser mayor a la fecha checkout.")}
-            web.Post("btnRegSlctdID", Campos("date_from", caso.Item1(0), "date_to", caso.Item1(1)))
-            Assert.Equal(caso.Item2, Regex.Match(web.Html, "<strong>Error!</strong>([^<]*)").Groups(1).Value)
+            web.Post("btnRegSlctdID", WebSession.Campos("date_from", caso.Item1(0), "date_to", caso.Item1(1)))
+            Assert.Equal(caso.Item2, web.Alerta)
         Next
     End Sub
 
@@ -69,9 +61,9 @@ Public Class HotelesTests
         Dim web As WebSession = WebSession.LoggedIn()
         Dim id As Integer = Solicitar(web)
         web.Get("Servicios/Hoteles/reserva_list_view.aspx")
-        Dim filas As String() = Regex.Matches(web.Html, "<tr>\s*<td>(\d+)</td>").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToArray()
+        Dim filas As String() = web.Ids
         Assert.Contains("Solicitudes de hospedaje ( " & filas.Length & " )", web.Text)
-        web.Post("grvSlctdHtlID", Campos("__EVENTARGUMENT", "Detalle_Rsva$" & Array.IndexOf(filas, id.ToString())))
+        web.Post("grvSlctdHtlID", WebSession.Campos("__EVENTARGUMENT", "Detalle_Rsva$" & Array.IndexOf(filas, id.ToString())))
         Assert.Equal("/Servicios/Hoteles/reserva_detalle.aspx?id=" & id, web.Url.PathAndQuery)
     End Sub
 

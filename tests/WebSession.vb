@@ -91,6 +91,29 @@ Public Class WebSession
         Return If(m.Success, HttpUtility.HtmlDecode(m.Groups(1).Value), Nothing)
     End Function
 
+    ''' <summary>Field values from name, value pairs.</summary>
+    Public Shared Function Campos(ParamArray pares As String()) As Dictionary(Of String, String)
+        Dim d As New Dictionary(Of String, String)
+        For i As Integer = 0 To pares.Length - 1 Step 2
+            d(pares(i)) = pares(i + 1)
+        Next
+        Return d
+    End Function
+
+    ''' <summary>The text of the page's error alert (Funciones.Alerts).</summary>
+    Public ReadOnly Property Alerta As String
+        Get
+            Return Regex.Match(Html, "<strong>Error!</strong>([^<]*)").Groups(1).Value
+        End Get
+    End Property
+
+    ''' <summary>The ids in the first cell of a list page's rows, in order.</summary>
+    Public ReadOnly Property Ids As String()
+        Get
+            Return Regex.Matches(Html, "<tr>\s*<td>(\d+)</td>").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToArray()
+        End Get
+    End Property
+
     ''' <summary>A session logged in as the corporate employee María González (registered once).</summary>
     Public Shared Function LoggedIn() As WebSession
         Call New Request().Registrar_UserB2C(Usuario, Clave)
