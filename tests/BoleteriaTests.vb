@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 ''' <summary>Flight requests: the request page, its confirmation, the list, the detail and the proposal.</summary>
 Public Class BoleteriaTests
     Private Const Pagina As String = "Servicios/Boleteria/solicitud_boleteria.aspx"
