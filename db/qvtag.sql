@@ -139,7 +139,8 @@ BEGIN
     int_errortkt := 0;
 END $$;
 
--- Column positions are those that solicitud_confirm and solicitud_detalle read.
+-- Column positions are those that solicitud_confirm and solicitud_detalle read; a one-way flight
+-- arrives on its departure day.
 CREATE FUNCTION sp_listsolicitudes_tkt(id_solicitud int DEFAULT 0)
 RETURNS TABLE ("id_Solicitud" int, "id_Corp" int, "id_Solicitante" int, "Registro" text, "id_Estatus" int, "id_Origen" int,
     "id_Destino" int, "id_Aerolinea" int, "id_Clase" int, "Fecha_Llegada" timestamp, "Fecha_Salida" timestamp, "id_TipoViaje" int,
@@ -149,7 +150,7 @@ RETURNS TABLE ("id_Solicitud" int, "id_Corp" int, "id_Solicitante" int, "Registr
     "Origen" text, "Destino" text, "Motivo" text, "Ciudad_Origen" text, "Ciudad_Destino" text, "id_UserCorp" int, "Corporativo" text,
     "Solicitante" text, "Fecha_Solicitud" timestamp) LANGUAGE sql AS $$
     SELECT s.id, s.id_corp, s.id_solicitante, s.registro, s.id_estatus, s.id_origen, s.id_destino, s.id_aerolinea, s.id_clase,
-        s.fecha_llegada, s.fecha_salida, s.id_tipoviaje, s.cant_pax, s.id_motivo, s.grp_clientes, s.grp_adicional, s.grp_asiento,
+        COALESCE(s.fecha_llegada, s.fecha_salida), s.fecha_salida, s.id_tipoviaje, s.cant_pax, s.id_motivo, s.grp_clientes, s.grp_adicional, s.grp_asiento,
         s.grp_preferencia, s.localizador, s.bit_idavuelta, s.bit_oneway, s.observaciones, s.id_tipoviaje = 1, s.id_userqv,
         c.nombre, c.apellido, c.email_corp1, e.nombre, a.descripcion, k.descripcion,
         o.ciudad || ' - ' || o.nombreaeropuerto, d.ciudad || ' - ' || d.nombreaeropuerto, m.descripcion, o.ciudad, d.ciudad,

@@ -51,6 +51,18 @@ Public Class BoleteriaTests
     End Sub
 
     <Fact>
+    Public Sub OneWayRequest_ShowsOnlyItsDeparture()
+        Dim web As WebSession = WebSession.LoggedIn()
+        web.Get(Pagina)
+        web.Post("grvPaxID$ctl02$lstPaxID", WebSession.Campos("grvPaxID$ctl02$lstPaxID", "4"))
+        web.Post("btnRegSlctdID", WebSession.Campos("lstTipoID", "2", "hfCdadOrgnID", "1", "hfCdadDstnID", "6", "tipoRuta", "inpIdaNacID", "inpFecIdaNacID", "2027-05-02"))
+        Assert.Contains("Tipo Internacional", web.Text)
+        web.Get(web.Url.PathAndQuery.Replace("solicitud_confirm.aspx?is=", "solicitud_detalle.aspx?id="))
+        Assert.Contains("Solo ida Ruta: Caracas a Miami | Fecha: 02/5/2027", web.Text)
+        Assert.DoesNotContain("Ida y vuelta", web.Text)
+    End Sub
+
+    <Fact>
     Public Sub List_ShowsTheRequestAndOpensItsDetail()
         Dim web As WebSession = WebSession.LoggedIn()
         Dim id As Integer = Solicitar(web)
