@@ -45,8 +45,8 @@ CREATE TABLE adicionales_solicitud (id serial PRIMARY KEY, id_solicitud int, id_
 CREATE TABLE correos_b2c (id serial PRIMARY KEY, remitente text, receptor text, copia text, asunto text, mensaje text, fecha timestamp DEFAULT now());
 
 CREATE FUNCTION sp_listaeropuertos(tipo int DEFAULT 0)
-RETURNS TABLE ("Id_CodAeropuerto" int, "Name" text, "Codigo" text, "Ciudad" text, "Pais" text, "Nacional" int) LANGUAGE sql AS $$
-    SELECT id_codaeropuerto, ciudad || ' - ' || nombreaeropuerto || ' (' || codigo || ')', codigo, ciudad, pais, nacional
+RETURNS TABLE ("Id_CodAeropuerto" int, "Name" text) LANGUAGE sql AS $$
+    SELECT id_codaeropuerto, ciudad || ' - ' || nombreaeropuerto || ' (' || codigo || ')'
     FROM qv_aeropuertos WHERE $1 = 0 OR ($1 = 1 AND nacional = 1) OR ($1 = 2 AND nacional = 0) ORDER BY ciudad $$;
 CREATE FUNCTION sp_listclasevuelos() RETURNS TABLE ("Id_ClaseVuelo" int, "Descripcion" text) LANGUAGE sql AS
     'SELECT id, descripcion FROM clasevuelos ORDER BY id';
@@ -55,11 +55,11 @@ CREATE FUNCTION sp_listaerolineas(idla int DEFAULT 0) RETURNS TABLE ("ID_Aerolin
 -- The city form lists the cities that have hotels; the hotel form lists the hotels of one city.
 CREATE FUNCTION sp_listhoteles(bit_ciudadxhotel boolean DEFAULT false, bit_hotelxciudad boolean DEFAULT false,
     bit_nacional boolean DEFAULT false, bit_internacional boolean DEFAULT false, ciudad text DEFAULT NULL)
-RETURNS TABLE ("ID_Hoteles" int, "Nombre" text, "Ciudad" text, "Direccion" text) LANGUAGE sql AS $$
-    SELECT DISTINCT NULL::int, NULL::text, h.ciudad, NULL::text FROM hoteles h
+RETURNS TABLE ("ID_Hoteles" int, "Nombre" text, "Ciudad" text) LANGUAGE sql AS $$
+    SELECT DISTINCT NULL::int, NULL::text, h.ciudad FROM hoteles h
     WHERE $1 AND NOT $2 AND (($3 AND h.nacional) OR ($4 AND NOT h.nacional) OR NOT ($3 OR $4))
     UNION ALL
-    SELECT h.id, h.nombre, h.ciudad, h.direccion FROM hoteles h WHERE $2 AND h.ciudad = $5
+    SELECT h.id, h.nombre, h.ciudad FROM hoteles h WHERE $2 AND h.ciudad = $5
     ORDER BY 3, 2 $$;
 CREATE FUNCTION sp_listtipohabitacion() RETURNS TABLE ("id" int, "Tipo_Habitacion" text) LANGUAGE sql AS
     'SELECT id, descripcion FROM tipohabitacion ORDER BY id';
@@ -78,9 +78,9 @@ CREATE FUNCTION sp_listestatussolctd_qv(activos int DEFAULT 0)
 RETURNS TABLE ("id_LineaProducto" int, "Nombre" text, "Descripcion" text, "Activo" boolean) LANGUAGE sql AS
     'SELECT id, nombre, descripcion, activo FROM estatus WHERE $1 = 0 OR activo ORDER BY id';
 CREATE FUNCTION sp_listclientes(id_corp int DEFAULT 0, id_cliente int DEFAULT 0)
-RETURNS TABLE ("id_Cliente" int, "id_Corp" int, "Nombre" text, "Apellido" text, "Email_Corp1" text, "Cod_Empleado" text,
-    "Centro_Costo" text, "Cargo" text) LANGUAGE sql AS $$
-    SELECT id, clientes.id_corp, nombre, apellido, email_corp1, cod_empleado, centro_costo, cargo FROM clientes
+RETURNS TABLE ("id_Cliente" int, "Nombre" text, "Apellido" text, "Email_Corp1" text, "Cod_Empleado" text, "Centro_Costo" text)
+LANGUAGE sql AS $$
+    SELECT id, nombre, apellido, email_corp1, cod_empleado, centro_costo FROM clientes
     WHERE ($1 = 0 OR clientes.id_corp = $1) AND ($2 = 0 OR id = $2) ORDER BY nombre, apellido $$;
 
 -- Tipo 1 (LIST_USERS.Unico) is the login: the user whose e-mail and password match; tipo 2 lists every user.
