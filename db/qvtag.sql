@@ -261,6 +261,6 @@ INSERT INTO lineaproducto VALUES (1, 'Boletería', 'Boletos aéreos', true), (2,
 INSERT INTO corporativos VALUES (1, 'Norterio Group', 'Norterio Group C.A.');
 INSERT INTO clientes VALUES
     (1, 1, 'María', 'González', 'V-12345678', 'Gerente de Ventas', 'maria.gonzalez@norterio.example', 'maria@personal.example', 'E-001', 'CC-100'),
-    (2, 1, 'José', 'Rodríguez', 'V-23456789', 'Analista', 'jose.rodriguez@norterio.example', '', 'E-002', 'CC-200'),
-    (3, 1, 'Ana', 'Martínez', 'V-34567890', 'Coordinadora', 'ana.martinez@norterio.example', '', 'E-003', 'CC-100'),
-    (4, 1, 'Carlos', 'López', 'V-45678901', 'Director', 'carlos.lopez@norterio.example', '', 'E-004', 'CC-300');
+    (2, 1, 'José', 'Rodríguez', 'V-23456789', 'Analista', 'jose.rodriguez@norterio.example', NULL, 'E-002', 'CC-200'),
+    (3, 1, 'Ana', 'Martínez', 'V-34567890', 'Coordinadora', 'ana.martinez@norterio.example', NULL, 'E-003', 'CC-100'),
+    (4, 1, 'Carlos', 'López', 'V-45678901', 'Director', 'carlos.lopez@norterio.example', NULL, 'E-004', 'CC-300');

@@ -18,6 +18,7 @@ Public Class AccountTests
     Public Sub Register_RefusesDifferentPasswordsAndNonClients()
         Assert.Contains("Ambas contraseñas deben ser iguales.", Registrar("ana.martinez@norterio.example", "abc", "abd"))
         Assert.Contains("El correo no aparece registrado como cliente.", Registrar("alguien@otra.example", "abc", "abc"))
+        Assert.Contains("El correo no aparece registrado como cliente.", Registrar("", "", ""))
     End Sub
 
     <Fact>
@@ -66,6 +67,7 @@ Public Class AccountTests
     Public Sub LoginPage_IsServedWithItsFields()
         Dim web As New WebSession()
         web.Get("Account/login.aspx")
+        Assert.Equal("text/html; charset=utf-8", web.ContentType)
         Assert.Contains("name=""inpEmailID""", web.Html)
         Assert.Contains("name=""inpmstryID"" id=""inpmstryID"" type=""password""", web.Html)
         Assert.Contains("id=""btnLoginID""", web.Html)

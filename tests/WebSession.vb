@@ -16,6 +16,7 @@ Public Class WebSession
     Private ReadOnly client As HttpClient
     Public Property Url As Uri
     Public Property Html As String
+    Public Property ContentType As String
 
     Public Sub New()
         client = New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer(), .AllowAutoRedirect = False}) With {.BaseAddress = New Uri(Site), .Timeout = TimeSpan.FromMinutes(5)}
@@ -52,6 +53,7 @@ Public Class WebSession
             response = client.GetAsync(New Uri(response.RequestMessage.RequestUri, location)).Result
         End While
         Url = response.RequestMessage.RequestUri
+        ContentType = response.Content.Headers.ContentType?.ToString()
         Html = response.Content.ReadAsStringAsync().Result
         Return Html
     End Function
