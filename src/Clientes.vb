@@ -99,7 +99,7 @@ Public Class Clientes
             sqlcmd.CommandType = CommandType.StoredProcedure
             sqlcmd.Parameters.AddWithValue("@ID_CORP", idCorp)
             sqlcmd.Parameters.AddWithValue("@ID_CLIENTE", idCliente)
-            sqlcmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            sqlcmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             sqlcmd.Connection.Open()
             dr = sqlcmd.ExecuteReader()
 
@@ -112,6 +112,8 @@ Public Class Clientes
             sqlcmd.Connection.Close()
 
         Catch ex As Exception
+            If dr IsNot Nothing Then dr.Close()
+            If sqlcmd.Connection IsNot Nothing Then sqlcmd.Connection.Close()
             listClientes = Nothing
             Return listClientes
         End Try

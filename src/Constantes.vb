@@ -5,7 +5,11 @@
 Module Constantes
 
     'Constantes BD
-    Public Const _str_Conexion As String = "Data Source=dbserver.example;Initial Catalog=NORTERIO_FV;User ID=<db_user>;Password=<db_password>"
+    Public ReadOnly Property _str_Conexion As String
+        Get
+            Return ConfigurationManager.ConnectionStrings("_str_Conexion").ConnectionString
+        End Get
+    End Property
 
     'Constantes Correo
     Public Const _emailRemitente As String = "remitente@correo.example"

@@ -61,17 +61,17 @@ Public Class Funciones
 
         ' The html and body tags open in the greeting and close in the farewell, so the body must
         ' be placed between them in that order.
-        strSaludo_lw = "<html><body><header><img src='http://info.empresa.example/pool_img/banners/banner_all.png'/></header><p style='text-align:justify; background:white'><b><span style='font-size: 12pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFont';'>Estimado usuario,</span></b></p> <br />"
-        strDespedida_lw = "<br /><br /><p><span style='font-size: 12pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFont';'>Atentamente,</span></p><p><span style='font-size: 12pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFont';'>Equipo NORTERIO Group.</span></p></body></html>"
+        strSaludo_lw = "<html><body><header><img src='http://info.empresa.example/pool_img/banners/banner_all.png'/></header><p style='text-align:justify; background:white'><b><span style='font-size: 12pt; font-family: Arial, sans-serif, serif, EmojiFont;'>Estimado usuario,</span></b></p> <br />"
+        strDespedida_lw = "<br /><br /><p><span style='font-size: 12pt; font-family: Arial, sans-serif, serif, EmojiFont;'>Atentamente,</span></p><p><span style='font-size: 12pt; font-family: Arial, sans-serif, serif, EmojiFont;'>Equipo NORTERIO Group.</span></p></body></html>"
 
         Select Case intTipo
 
             Case TIPO_MAIL.CAMBIO_STATUS_SOLCT
                 strAsunto = "Sistema de Gestión de Servicios NORTERIO GROUP - Actualización de solicitud"
                 ' & converts the Integer idSolicitud to text inside the concatenation.
-                strCuerpoCorreo = "<p><span style='font-size: 12pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFont';'>Su solicitud ha sido actualizada correctamente. A continuación el detalle de la actualización:</span></p>" + "<br />" +
-                       "<p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>N° Solicitud: " & idSolicitud & "</span> </p>" +
-                       "<p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Estatus: " + strEstatus_Solct + "</span> </p>"
+                strCuerpoCorreo = "<p><span style='font-size: 12pt; font-family: Arial, sans-serif, serif, EmojiFont;'>Su solicitud ha sido actualizada correctamente. A continuación el detalle de la actualización:</span></p>" + "<br />" +
+                       "<p><span style='font-size: 14pt; font-family: Arial, sans-serif, serif, EmojiFon;'>N° Solicitud: " & idSolicitud & "</span> </p>" +
+                       "<p><span style='font-size: 14pt; font-family: Arial, sans-serif, serif, EmojiFon;'>Estatus: " + strEstatus_Solct + "</span> </p>"
                 strCuerpoFinal = strSaludo_lw + strCuerpoCorreo + strDespedida_lw
                 intResultado = objRequest.EnviarCorreo(strRemitente, strRecep, strCopyTo, strCuerpoFinal, strAsunto)
 
@@ -79,11 +79,11 @@ Public Class Funciones
                 strAsunto = "Sistema de Gestión de Servicios NORTERIO GROUP - Registro de solicitud"
                 ' The request date is the server's current date as dd/M/yyyy: the day has two
                 ' digits and the month is not padded.
-                strCuerpoCorreo = "<p><span style='font-size: 12pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFont';'>Su solicitud ha sido registrada correctamente. A continuación el detalle de la solicitud:</span></p>" + "<br />" +
-                                     "<p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>N° Solicitud: " & idSolicitud & "</span> </p>" +
-                                     "<p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Solicitante: " + strSolicitante + "</span> </p>" +
-                                  "<p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Fecha Solicitud: " & DateTime.Today.ToString("dd/M/yyyy") + "</span> </p>" +
-                                     "<p><span style='font-size: 14pt; font-family: 'Arial', 'sans-serif', serif, 'EmojiFon';'>Tipo Solicitud: " + strTipoSolicitud + "</span> </p>"
+                strCuerpoCorreo = "<p><span style='font-size: 12pt; font-family: Arial, sans-serif, serif, EmojiFont;'>Su solicitud ha sido registrada correctamente. A continuación el detalle de la solicitud:</span></p>" + "<br />" +
+                                     "<p><span style='font-size: 14pt; font-family: Arial, sans-serif, serif, EmojiFon;'>N° Solicitud: " & idSolicitud & "</span> </p>" +
+                                     "<p><span style='font-size: 14pt; font-family: Arial, sans-serif, serif, EmojiFon;'>Solicitante: " + strSolicitante + "</span> </p>" +
+                                  "<p><span style='font-size: 14pt; font-family: Arial, sans-serif, serif, EmojiFon;'>Fecha Solicitud: " & DateTime.Today.ToString("dd/M/yyyy") + "</span> </p>" +
+                                     "<p><span style='font-size: 14pt; font-family: Arial, sans-serif, serif, EmojiFon;'>Tipo Solicitud: " + strTipoSolicitud + "</span> </p>"
                 strCuerpoFinal = strSaludo_lw + strCuerpoCorreo + strDespedida_lw
                 intResultado = objRequest.EnviarCorreo(strRemitente, strRecep, strCopyTo, strCuerpoFinal, strAsunto)
 

@@ -62,21 +62,22 @@ Public Class Linea_Producto
         Try
             sqlcmd.CommandType = CommandType.StoredProcedure
             sqlcmd.Parameters.AddWithValue("@ACTIVOS", Activos)
-            sqlcmd.Connection = New SqlConnection("Data Source=db-server.example;Initial Catalog=QVTA_FV;User ID=app_user;Password=YOUR_PASSWORD")
+            sqlcmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db-server").ConnectionString)
             sqlcmd.Connection.Open()
             dr = sqlcmd.ExecuteReader()
 
             While dr.Read()
-                ' DBNull.ToString() is empty, so a missing Nombre or Descripcion becomes "-". A
-                ' missing Activo also gives "-", which cannot convert to Boolean. That exception
-                ' makes the whole call return Nothing.
+                ' DBNull.ToString() is empty, so a missing Nombre or Descripcion becomes "-", and a
+                ' missing Activo becomes False.
                 listLineaProducto.Add(New Linea_Producto(CInt(dr("id_LineaProducto")), IIf(dr("Nombre").ToString() = "", "-", dr("Nombre")),
-                                      IIf(dr("Descripcion").ToString() = "", "-", dr("Descripcion")), IIf(dr("Activo").ToString() = "", "-", dr("Activo"))))
+                                      IIf(dr("Descripcion").ToString() = "", "-", dr("Descripcion")), IIf(dr("Activo").ToString() = "", False, dr("Activo"))))
             End While
             dr.Close()
             sqlcmd.Connection.Close()
 
         Catch ex As Exception
+            If dr IsNot Nothing Then dr.Close()
+            If sqlcmd.Connection IsNot Nothing Then sqlcmd.Connection.Close()
             listLineaProducto = Nothing
             Return listLineaProducto
         End Try

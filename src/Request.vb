@@ -12,7 +12,7 @@ Public Class Request
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Parameters.AddWithValue("@TIPO", intTipoList)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -30,7 +30,7 @@ Public Class Request
         Dim cmd As New SqlCommand("sp_ListClaseVuelos")
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -49,7 +49,7 @@ Public Class Request
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Parameters.AddWithValue("@IDLA", id)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -73,7 +73,7 @@ Public Class Request
             cmd.Parameters.AddWithValue("BIT_NACIONAL", bitNacional)
             cmd.Parameters.AddWithValue("BIT_INTERNACIONAL", bitInternacional)
             '------------------------------------
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -91,7 +91,7 @@ Public Class Request
         Dim cmd As New SqlCommand("sp_ListTipoHabitacion")
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -124,7 +124,7 @@ Public Class Request
         Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Parameters.AddWithValue("@IDTIPO_SOLCTD", idTipoSolctd)
             cmd.Parameters.AddWithValue("@IDCORP", idCorp)
             cmd.Parameters.AddWithValue("@IDSOLICITANTE", idSolicitante)
@@ -159,7 +159,7 @@ Public Class Request
         Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Parameters.AddWithValue("@EMAIL_CL", emailClnt)
             cmd.Parameters.AddWithValue("@REGISTRO", Registro)
             cmd.Parameters.AddWithValue("@CLAVE", strClave)
@@ -185,7 +185,7 @@ Public Class Request
             cmd.Parameters.AddWithValue("@USER", strUser)
             cmd.Parameters.AddWithValue("@CLAVE", strClave)
             cmd.Parameters.AddWithValue("@TIPO", intTipo)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -226,7 +226,7 @@ Public Class Request
         Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Parameters.AddWithValue("@ID_CORP", idCorp)
             cmd.Parameters.AddWithValue("@IDORIGEN", idOrigen)
             cmd.Parameters.AddWithValue("@IDDESTINO", idDestino)
@@ -268,7 +268,7 @@ Public Class Request
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Parameters.AddWithValue("@ID_SOLICITUD", int_idSolicitud)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -286,7 +286,7 @@ Public Class Request
         Dim cmd As New SqlCommand("sp_ListMotivoViaje")
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -307,7 +307,7 @@ Public Class Request
             cmd.Parameters.AddWithValue("@INT_SERVICIO", intServicio)
             cmd.Parameters.AddWithValue("@BIT_BOLETO", bitBoleto)
             cmd.Parameters.AddWithValue("@BIT_HOTEL", bitHotel)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -325,7 +325,7 @@ Public Class Request
         Dim cmd As New SqlCommand("sp_ListTipoAsiento")
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -345,7 +345,7 @@ Public Class Request
         Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Parameters.AddWithValue("@strRemitente", strRemitente)
             cmd.Parameters.AddWithValue("@strReceptor", strReceptor)
             cmd.Parameters.AddWithValue("@strReceptorCopy", strCopy)
@@ -371,7 +371,7 @@ Public Class Request
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Parameters.AddWithValue("@ID_SOLICITUD", int_solctd)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -390,7 +390,7 @@ Public Class Request
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Parameters.AddWithValue("@ID_SOLICITUD", int_solctd)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -416,7 +416,7 @@ Public Class Request
             cmd.Parameters.AddWithValue("CIUDAD", strCiudad)
             '------------------------------------
 
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -434,7 +434,7 @@ Public Class Request
         Dim cmd As New SqlCommand("sp_ListTipoHabitacion")
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -469,7 +469,7 @@ Public Class Request
         Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Parameters.AddWithValue("@IDCORP", idCorp)
             cmd.Parameters.AddWithValue("@IDHOTEL", idHotel)
             cmd.Parameters.AddWithValue("@BITNACIONAL", bitNacional)
@@ -507,7 +507,7 @@ Public Class Request
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Parameters.AddWithValue("@ID_SOLICITUD", int_idSolicitud)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -526,7 +526,7 @@ Public Class Request
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Parameters.AddWithValue("@ID_SOLICITUD", int_solctd)
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Connection.Open()
             cmd.ExecuteNonQuery()
             Dim da As New SqlDataAdapter(cmd)
@@ -548,7 +548,7 @@ Public Class Request
         Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
-            cmd.Connection = New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=YOUR_USER;Password=YOUR_PASSWORD")
+            cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
             cmd.Parameters.AddWithValue("@ID_SOLICITUD", intSolct)
             cmd.Parameters.AddWithValue("@ID_ESTATUS", intStatus)
             cmd.Parameters.AddWithValue("@ID_USERQV", intUserQV)

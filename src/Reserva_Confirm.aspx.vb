@@ -51,6 +51,8 @@ Public Class reserva_confirm
         Dt_Sol_Htl = objRequest.Listar_SolctdHtl(sol_id)
         If Dt_Sol_Htl Is Nothing = False Then
             If Dt_Sol_Htl.Rows.Count > 0 Then
+                ' Another user's request is not shown; the list opens instead.
+                If CInt(Dt_Sol_Htl.Rows(0).Item(5)) <> CInt(Session("_ses_userIdCliente")) Then Response.Redirect("reserva_list_view.aspx")
                 bit_nal = IIf(Dt_Sol_Htl.Rows(0).Item(13) Is DBNull.Value, False, Dt_Sol_Htl.Rows(0).Item(13))
 
                 bit_intnal = IIf(Dt_Sol_Htl.Rows(0).Item(14) Is DBNull.Value, False, Dt_Sol_Htl.Rows(0).Item(14))
@@ -106,8 +108,8 @@ Public Class reserva_confirm
                     For j As Integer = 1 To Dst_Hspds.Rows.Count()
                         i = i + 1
                         usrFullName = Dst_Hspds.Rows(j - 1).Item(3).ToString & " " & Dst_Hspds.Rows(j - 1).Item(4).ToString
-                        usrPhn = IIf(Dst_Hspds.Rows(j - 1).Item(5).ToString Is DBNull.Value, "N/A", Dst_Hspds.Rows(j - 1).Item(5).ToString)
-                        usrPaxType = IIf(Dst_Hspds.Rows(j - 1).Item(7).ToString Is DBNull.Value, "N/A", Dst_Hspds.Rows(j - 1).Item(7).ToString)
+                        usrPhn = IIf(Dst_Hspds.Rows(j - 1).Item(5) Is DBNull.Value, "N/A", Dst_Hspds.Rows(j - 1).Item(5).ToString)
+                        usrPaxType = IIf(Dst_Hspds.Rows(j - 1).Item(7) Is DBNull.Value, "N/A", Dst_Hspds.Rows(j - 1).Item(7).ToString)
                         mySecHTML = mySecHTML & "<div class='col-sms-6 col-sm-6 col-lg-3' style='display: inline-table;'>" & _
                                                 "<div class='icon-box iconPax'>" & _
                                                 "<i class='soap-icon-user circle skin-color' style='margin-bottom: 10px;font-size: 1.3333em;'></i>" & _

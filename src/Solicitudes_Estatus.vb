@@ -62,21 +62,23 @@ Public Class Solicitudes_Estatus
         Try
             sqlcmd.CommandType = CommandType.StoredProcedure
             sqlcmd.Parameters.AddWithValue("@ACTIVOS", Activos)
-            sqlcmd.Connection = New SqlConnection("Data Source=db-server.example;Initial Catalog=QVTA_FV;User ID=app_user;Password=YOUR_PASSWORD")
+            sqlcmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db-server").ConnectionString)
             sqlcmd.Connection.Open()
             dr = sqlcmd.ExecuteReader()
 
             While dr.Read()
                 ' The procedure's result must expose id_LineaProducto, Nombre, Descripcion and
-                ' Activo, or the call returns Nothing. Empty or NULL text becomes "-". A NULL
-                ' Activo fails Boolean conversion with the same result.
+                ' Activo, or the call returns Nothing. Empty or NULL text becomes "-", and a NULL
+                ' Activo becomes False.
                 _listEstatusSolctd.Add(New Solicitudes_Estatus(CInt(dr("id_LineaProducto")), IIf(dr("Nombre").ToString() = "", "-", dr("Nombre")),
-                                      IIf(dr("Descripcion").ToString() = "", "-", dr("Descripcion")), IIf(dr("Activo").ToString() = "", "-", dr("Activo"))))
+                                      IIf(dr("Descripcion").ToString() = "", "-", dr("Descripcion")), IIf(dr("Activo").ToString() = "", False, dr("Activo"))))
             End While
             dr.Close()
             sqlcmd.Connection.Close()
 
         Catch ex As Exception
+            If dr IsNot Nothing Then dr.Close()
+            If sqlcmd.Connection IsNot Nothing Then sqlcmd.Connection.Close()
             _listEstatusSolctd = Nothing
             Return _listEstatusSolctd
         End Try

@@ -16,7 +16,7 @@ Public Class index
         ' 1) loaded below.
         inpIdaID.Checked = True
         chkNcnalID.Checked = True
-        chkNcnalID.Enabled = True
+        chkNcnalID.Enabled = False
         chkIntrnalID.Checked = False
 
         ListarAeropuertos(1)
@@ -32,10 +32,10 @@ Public Class index
     Sub ListarAeropuertos(Optional intTipo As Integer = 0)
         Dim dtConsulta As DataTable = Nothing
         dtConsulta = objRequest.ListarAeropuertos(intTipo)
+        lstCiudadOrigenID.Items.Clear()
+        lstCiudadDestinoID.Items.Clear()
         If Not dtConsulta Is Nothing Then
             If dtConsulta.Rows.Count > 0 Then
-                lstCiudadOrigenID.Items.Clear()
-                lstCiudadDestinoID.Items.Clear()
                 lstCiudadOrigenID.DataSource = dtConsulta
                 ' Origin and destination share one table, so both lists offer the same airports
                 ' with the same codes as values.
@@ -49,8 +49,7 @@ Public Class index
                 lstCiudadOrigenID.SelectedIndex = 0
                 lstCiudadDestinoID.SelectedIndex = 0
             Else
-                ' Existing items are not cleared on this path, so any previously bound airports
-                ' stay below the N/A entry.
+                ' The lists were cleared above, so N/A is their only entry.
                 lstCiudadOrigenID.Items.Insert(0, "N/A")
                 lstCiudadDestinoID.Items.Insert(0, "N/A")
             End If
@@ -261,13 +260,13 @@ Public Class index
             ' The list texts are sent rather than their values, so the confirmation shows airport,
             ' class and airline names; fs is today's date at midnight in the server culture's
             ' format.
-            str = String.Concat("fs=", Today.Date.ToString, "&tp=", strNacInternac, " - ", strTipoIda, "&og=", lstCiudadOrigenID.SelectedItem.Text, "&dn=", lstCiudadDestinoID.SelectedItem.Text, "&fi=", date_vuelo.Value, "&fv=", date_vueloVueltaID.Value, "&cl=", lstClaseID.SelectedItem.Text, "&la=", lstLaID.SelectedItem.Text)
+            str = String.Concat("fs=", Server.UrlEncode(Today.Date.ToString), "&tp=", Server.UrlEncode(strNacInternac & " - " & strTipoIda), "&og=", Server.UrlEncode(lstCiudadOrigenID.SelectedItem.Text), "&dn=", Server.UrlEncode(lstCiudadDestinoID.SelectedItem.Text), "&fi=", Server.UrlEncode(date_vuelo.Value), "&fv=", Server.UrlEncode(date_vueloVueltaID.Value), "&cl=", Server.UrlEncode(lstClaseID.SelectedItem.Text), "&la=", Server.UrlEncode(lstLaID.SelectedItem.Text))
             ' Response.Redirect ends the current response here, so nothing after it runs on
             ' success.
             Response.Redirect("Confim_Tkt.aspx" & "?" & str)
 
         Else
-            MsgBox("Hubo un Error.")
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "alert", "alert('Hubo un Error.');", True)
         End If
     End Sub
 

@@ -26,7 +26,7 @@ Public Class solicitud
     End Sub
     Sub ListarAeropuertos(Optional intTipo As Integer = 0)
         Dim dt As DataTable = Nothing
-        dt = objRequest.ListarAeropuertos(0)
+        dt = objRequest.ListarAeropuertos(intTipo)
         If dt IsNot Nothing Then
             If dt.Rows.Count > 0 Then
                 lstCiudadOrigenID.Items.Clear()

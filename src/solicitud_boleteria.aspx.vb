@@ -76,7 +76,7 @@ Public Class solicitud1
     Public Shared Function GetAeropuertos(ByVal prefix As String) As String()
         Dim customers As New List(Of String)
         Using conn As New SqlConnection()
-            conn.ConnectionString = "Data Source=dbserver.example;Initial Catalog=NORTERIO_FV;User ID=<usuario>;Password=<contraseña>"
+            conn.ConnectionString = ConfigurationManager.ConnectionStrings("dbserver-NORTERIO_FV").ConnectionString
             Using cmd As New SqlCommand()
                 cmd.CommandText = "SELECT *,Pais + ' ' + Ciudad + ', ' + NombreAeropuerto AS Name FROM QVTAG.dbo.QV_Aeropuertos WHERE Ciudad like @SEARCHTEXT + '%' "
                 cmd.Parameters.AddWithValue("@SEARCHTEXT", prefix)
@@ -205,12 +205,12 @@ Public Class solicitud1
                 Exit Sub
             End If
 
-            If intOrgnID = 0 Or intOrgnID = Nothing Then
+            If intOrgnID = Nothing OrElse intOrgnID = 0 Then
                 FillAlerts(1, "Debe seleccionar el lugar de origen.")
                 Exit Sub
             End If
 
-            If intDstnoID = 0 Or intDstnoID = Nothing Then
+            If intDstnoID = Nothing OrElse intDstnoID = 0 Then
                 FillAlerts(1, "Debe seleccionar el lugar de destino.")
                 Exit Sub
             End If
@@ -319,7 +319,7 @@ Public Class solicitud1
                 grvPaxID.DataSource = dtCurrentTable
                 grvPaxID.DataBind()
 
-                For i As Integer = 0 To grvPaxID.Rows.Count - 1 - 1
+                For i As Integer = 0 To grvPaxID.Rows.Count - 1
                     grvPaxID.Rows(i).Cells(0).Text = Convert.ToString(i + 1)
                 Next
                 'Set Previous Data on Postbacks
@@ -522,7 +522,10 @@ Public Class solicitud1
                 hdf_idClntID.Value = listCliente(0).id.ToString()
             End If
         Catch ex As Exception
-
+            txtEmailPaxID.Text = ""
+            txtCodEmpleadoID.Text = ""
+            txtCcID.Text = ""
+            hdf_idClntID.Value = ""
         End Try
 
     End Sub
@@ -591,7 +594,7 @@ Public Class solicitud1
             intCantAdicionales = intCantAdicionales + 1
         End If
 
-        Return strList.TrimEnd(",")
+        Return strList?.TrimEnd(",")
     End Function
 
     Function Cargar_AsientosxPasajeros() As String

@@ -62,6 +62,8 @@ Public Class solicitud_confirm
             Else
                 If dtSolicitud.Rows.Count > 0 Then
                     usuario_slctte_id = CInt(dtSolicitud.Rows(0).Item(2).ToString)
+                    ' Another user's request is not shown; the list opens instead.
+                    If usuario_slctte_id <> CInt(Session("_ses_userIdCliente")) Then Response.Redirect("listView_slctd.aspx")
                     origen = dtSolicitud.Rows(0).Item(30).ToString
                     destino = dtSolicitud.Rows(0).Item(31).ToString
                     clase = dtSolicitud.Rows(0).Item(29).ToString

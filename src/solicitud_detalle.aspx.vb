@@ -52,7 +52,7 @@ Public Class solicitud_detalle
         Dim valor As Boolean = False
 
         Try
-            If Me.Request.QueryString("id").ToString = Nothing Then
+            If Me.Request.QueryString("id") = Nothing Then
             Else
                 id_Solicitud = Me.Request.QueryString("id")
                 id_Usuario = Session("_ses_userId".ToString())

@@ -97,7 +97,7 @@ Public Class solicitud_reserva
             lstCiudadxHotelID.DataValueField = "Ciudad"
             lstCiudadxHotelID.DataTextField = "Ciudad"
             lstCiudadxHotelID.DataBind()
-            lstCiudadxHotelID.Items.Insert(0, "Seleccione...")
+            lstCiudadxHotelID.Items.Insert(0, New ListItem("Seleccione...", ""))
         End If
     End Sub
 
@@ -336,7 +336,7 @@ Public Class solicitud_reserva
                 grvHuespedID.DataSource = dt
                 grvHuespedID.DataBind()
 
-                For i As Integer = 0 To grvHuespedID.Rows.Count - 1 - 1
+                For i As Integer = 0 To grvHuespedID.Rows.Count - 1
                     grvHuespedID.Rows(i).Cells(0).Text = Convert.ToString(i + 1)
                 Next
 
@@ -417,8 +417,8 @@ Public Class solicitud_reserva
 
         Try
             ' sender.Text is the selected client id. Picking the "Selecciona..." placeholder makes
-            ' CInt throw into the empty Catch, and the row's fields stay as they were. Only the
-            ' first returned client is used.
+            ' CInt throw into the Catch, which empties the row's fields. Only the first returned
+            ' client is used.
             lstHuesped = objHuespedes.listarClientes(0, CInt(sender.text.ToString))
             If lstHuesped.Count > 0 Then
                 txtEmailPaxID.Text = lstHuesped(0).str_emailCorp_1.ToString
@@ -428,8 +428,10 @@ Public Class solicitud_reserva
             End If
 
         Catch ex As Exception
-
-
+            txtEmailPaxID.Text = ""
+            txtCodEmpleadoID.Text = ""
+            txtCcID.Text = ""
+            hdf_idClntID.Value = ""
         End Try
 
     End Sub
@@ -450,6 +452,7 @@ Public Class solicitud_reserva
             chkIntrnalID.Checked = False
 
             Listar_Ciudad(True)
+            Llenar_HotelxCiudad(chkNcnalID.Checked, chkIntrnalID.Checked, lstCiudadxHotelID.SelectedValue.ToString)
         End If
     End Sub
 
@@ -460,6 +463,7 @@ Public Class solicitud_reserva
             chkNcnalID.Checked = False
 
             Listar_Ciudad(False, True)
+            Llenar_HotelxCiudad(chkNcnalID.Checked, chkIntrnalID.Checked, lstCiudadxHotelID.SelectedValue.ToString)
         End If
     End Sub
 

@@ -26,7 +26,7 @@ Public Class test1
     Public Shared Function GetAeropuertos(prefix As String) As String()
         Dim customers As List(Of String) = New List(Of String)()
         Using con As New SqlConnection()
-            con.ConnectionString = "Data Source=db-server.example;Initial Catalog=QVTA_FV;User ID=app_user;Password=YOUR_PASSWORD"
+            con.ConnectionString = ConfigurationManager.ConnectionStrings("db-server").ConnectionString
             Using cmd As New SqlCommand()
                 cmd.CommandText = "SELECT *,Pais + ' ' + Ciudad + ', ' + NombreAeropuerto AS Name FROM QVTAG.dbo.QV_Aeropuertos WHERE Ciudad like @SEARCHTEXT + '%' "
                 cmd.Parameters.AddWithValue("@SEARCHTEXT", prefix)

@@ -17,7 +17,7 @@ Public Class test2
         CL.ListarTipoAsiento()
         Dim clientes As List(Of String) = New List(Of String)()
         Using sql As SqlConnection = New SqlConnection()
-            sql.ConnectionString = "Data Source=dbserver.example;Initial Catalog=QVTA_FV;User ID=YOUR_DB_USER;Password=YOUR_DB_PASSWORD"
+            sql.ConnectionString = ConfigurationManager.ConnectionStrings("dbserver-QVTA_FV").ConnectionString
             Using cmd As SqlCommand = New SqlCommand()
                 ' Matches cities that start with the prefix. The trailing % is added in SQL, so
                 ' any wildcards the user types still act as patterns.

@@ -88,6 +88,9 @@ Public Class AccountTests
         web.Post("chkIntrnalID", New Dictionary(Of String, String) From {{"chkIntrnalID", "on"}, {"chkNcnalID", Nothing}})
         Assert.Contains("Madrid - Aeropuerto Adolfo Suárez Madrid-Barajas (MAD)", web.Text)
         Assert.DoesNotContain("(CCS)", web.Text)
+        ' A date that does not exist is refused by the database; the page says so.
+        web.Post("btnSolctd_FlightID", New Dictionary(Of String, String) From {{"date_vuelo", "2027-02-30"}})
+        Assert.Contains("alert('Hubo un Error.');", web.Html)
         web.Post("btnSolctd_FlightID", New Dictionary(Of String, String) From {
             {"lstCiudadOrigenID", "6"}, {"lstCiudadDestinoID", "7"}, {"date_vuelo", "2027-02-01"}, {"date_vueloVueltaID", "2027-02-10"},
             {"lstClaseID", "2"}, {"lstLaID", "4"}})

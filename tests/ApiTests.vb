@@ -16,6 +16,19 @@ Public Class ApiTests
     End Sub
 
     <Fact>
+    Public Sub Listados_TakeAMissingActivoAsInactive()
+        WebSession.Sql("INSERT INTO dbo.lineaproducto VALUES (9, 'Seguros', NULL, NULL); INSERT INTO dbo.estatus VALUES (9, 'Pendiente', NULL, NULL)")
+        Try
+            Dim linea As Linea_Producto = New Linea_Producto().listarLineaProducto().Single(Function(l) l.id = 9)
+            Assert.Equal("-", linea.descripcion)
+            Assert.False(linea.activo)
+            Assert.False(New Solicitudes_Estatus().listarEstatusSolctd().Single(Function(s) s.id = 9).activo)
+        Finally
+            WebSession.Sql("DELETE FROM dbo.lineaproducto WHERE id = 9; DELETE FROM dbo.estatus WHERE id = 9")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RegistrarUserB2C_RegistersOnceAndOnlyClients()
         Dim request As New Request()
         Assert.Equal(0, request.Registrar_UserB2C("carlos.lopez@norterio.example", "clave"))

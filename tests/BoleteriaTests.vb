@@ -55,11 +55,22 @@ Public Class BoleteriaTests
         Dim web As WebSession = WebSession.LoggedIn()
         web.Get(Pagina)
         web.Post("grvPaxID$ctl02$lstPaxID", WebSession.Campos("grvPaxID$ctl02$lstPaxID", "4"))
-        web.Post("btnRegSlctdID", WebSession.Campos("lstTipoID", "2", "hfCdadOrgnID", "1", "hfCdadDstnID", "6", "tipoRuta", "inpIdaNacID", "inpFecIdaNacID", "2027-05-02"))
+        ' With no extra ticked, the request is stored all the same.
+        web.Post("btnRegSlctdID", WebSession.Campos("lstTipoID", "2", "hfCdadOrgnID", "1", "hfCdadDstnID", "6", "tipoRuta", "inpIdaNacID", "inpFecIdaNacID", "2027-05-02",
+                                         "chk_adc02ID", Nothing))
         Assert.Contains("Tipo Internacional", web.Text)
         web.Get(web.Url.PathAndQuery.Replace("solicitud_confirm.aspx?is=", "solicitud_detalle.aspx?id="))
         Assert.Contains("Solo ida Ruta: Caracas a Miami | Fecha: 02/5/2027", web.Text)
         Assert.DoesNotContain("Ida y vuelta", web.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Confirmation_ShowsOnlyTheUsersOwnRequests()
+        Dim ajena As Integer
+        Call New Request().Registrar_SolicitudTkt(1, 1, "2027-06-01", 1, 1, "2", "jose", 2, ajena, 2)
+        Dim web As WebSession = WebSession.LoggedIn()
+        web.Get("Servicios/Boleteria/solicitud_confirm.aspx?is=" & ajena)
+        Assert.EndsWith("/listView_slctd.aspx", web.Url.AbsolutePath)
     End Sub
 
     <Fact>

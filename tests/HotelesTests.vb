@@ -27,6 +27,7 @@ Public Class HotelesTests
         web.Get(Pagina)
         Assert.Contains(">Hotel Tamanaco<", Opciones(web, "lstHotelxCiudadID"))
         web.Post("chkIntrnalID", WebSession.Campos("chkIntrnalID", "on", "chkNcnalID", Nothing))
+        Assert.DoesNotContain("Tamanaco", Opciones(web, "lstHotelxCiudadID"))
         Assert.Contains(">Bogot&#225;<", Opciones(web, "lstCiudadxHotelID"))
         Assert.DoesNotContain(">Caracas<", Opciones(web, "lstCiudadxHotelID"))
         web.Post("lstCiudadxHotelID", WebSession.Campos("lstCiudadxHotelID", "Miami"))
@@ -54,6 +55,19 @@ Public Class HotelesTests
             web.Post("btnRegSlctdID", WebSession.Campos("date_from", caso.Item1(0), "date_to", caso.Item1(1)))
             Assert.Equal(caso.Item2, web.Alerta)
         Next
+        ' International cities start on "Seleccione...", which is no city.
+        web.Post("chkIntrnalID", WebSession.Campos("chkIntrnalID", "on", "chkNcnalID", Nothing))
+        web.Post("btnRegSlctdID", WebSession.Campos("date_from", "2027-04-01", "date_to", "2027-04-05"))
+        Assert.Equal("Debe seleccionar la ciudad destino.", web.Alerta)
+    End Sub
+
+    <Fact>
+    Public Sub Confirmation_ShowsOnlyTheUsersOwnRequests()
+        Dim ajena As Integer
+        Call New Request().Registrar_Solicitud_HTL(1, "2027-06-01", "2027-06-03", 1, "2-1", "jose", 2, ajena, 6)
+        Dim web As WebSession = WebSession.LoggedIn()
+        web.Get("Servicios/Hoteles/reserva_confirm.aspx?is=" & ajena)
+        Assert.EndsWith("/reserva_list_view.aspx", web.Url.AbsolutePath)
     End Sub
 
     <Fact>

@@ -3,7 +3,6 @@ Imports System.Net
 Imports System.Net.Http
 Imports System.Text
 Imports System.Text.RegularExpressions
-Imports System.Web
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -49,7 +48,7 @@ Public Class WebSession
     ''' <summary>Follows redirects as a browser does, reading the Location header's bytes as UTF-8.</summary>
     Private Function Keep(response As HttpResponseMessage) As String
         While CInt(response.StatusCode) >= 300 AndAlso CInt(response.StatusCode) < 400
-            Dim location As String = Encoding.UTF8.GetString(Encoding.GetEncoding("ISO-8859-1").GetBytes(Uri.UnescapeDataString(response.Headers.GetValues("Location").First())))
+            Dim location As String = Encoding.UTF8.GetString(Encoding.GetEncoding("ISO-8859-1").GetBytes(response.Headers.GetValues("Location").First()))
             response = client.GetAsync(New Uri(response.RequestMessage.RequestUri, location)).Result
         End While
         Url = response.RequestMessage.RequestUri
@@ -62,7 +61,7 @@ Public Class WebSession
     Public ReadOnly Property Text As String
         Get
             Dim withoutScripts As String = Regex.Replace(Html, "<script.*?</script>", "", RegexOptions.Singleline)
-            Return Regex.Replace(HttpUtility.HtmlDecode(Regex.Replace(withoutScripts, "<[^>]+>", " ")), "\s+", " ")
+            Return Regex.Replace(WebUtility.HtmlDecode(Regex.Replace(withoutScripts, "<[^>]+>", " ")), "\s+", " ")
         End Get
     End Property
 
@@ -80,17 +79,17 @@ Public Class WebSession
             Dim options As MatchCollection = Regex.Matches(list.Groups(2).Value, "<option([^>]*)value=""([^""]*)""")
             Dim chosen = options.Cast(Of Match)().FirstOrDefault(Function(o) o.Groups(1).Value.Contains("selected"))
             If chosen Is Nothing AndAlso options.Count > 0 Then chosen = options(0)
-            result(HttpUtility.HtmlDecode(list.Groups(1).Value)) = If(chosen Is Nothing, "", HttpUtility.HtmlDecode(chosen.Groups(2).Value))
+            result(WebUtility.HtmlDecode(list.Groups(1).Value)) = If(chosen Is Nothing, "", WebUtility.HtmlDecode(chosen.Groups(2).Value))
         Next
         For Each area As Match In Regex.Matches(page, "<textarea[^>]*name=""([^""]*)""[^>]*>(.*?)</textarea>", RegexOptions.Singleline)
-            result(HttpUtility.HtmlDecode(area.Groups(1).Value)) = HttpUtility.HtmlDecode(area.Groups(2).Value)
+            result(WebUtility.HtmlDecode(area.Groups(1).Value)) = WebUtility.HtmlDecode(area.Groups(2).Value)
         Next
         Return result
     End Function
 
     Private Shared Function Attribute(tag As String, name As String) As String
         Dim m As Match = Regex.Match(tag, "\s" & name & "=""([^""]*)""")
-        Return If(m.Success, HttpUtility.HtmlDecode(m.Groups(1).Value), Nothing)
+        Return If(m.Success, WebUtility.HtmlDecode(m.Groups(1).Value), Nothing)
     End Function
 
     ''' <summary>Field values from name, value pairs.</summary>
@@ -128,9 +127,19 @@ Public Class WebSession
     Public Const Usuario As String = "maria.gonzalez@norterio.example"
     Public Const Clave As String = "clave-maria"
 
+    Private Const Conexion As String = "Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=test;Password=test"
+
+    ''' <summary>Runs the test's own SQL on the database, through the stand-in.</summary>
+    Public Shared Sub Sql(texto As String)
+        Using con As New SqlConnection(Conexion)
+            con.Open()
+            Call New SqlCommand(texto, con).ExecuteNonQuery()
+        End Using
+    End Sub
+
     ''' <summary>Mails that the outbox of sp_B2C_EnviarCorreo holds with this subject and text.</summary>
     Public Shared Function Correos(asunto As String, texto As String) As Integer
-        Using con As New SqlConnection("Data Source=db01.example;Initial Catalog=QVTA_FV;User ID=test;Password=test")
+        Using con As New SqlConnection(Conexion)
             Dim cmd As New SqlCommand("SELECT count(*)::int FROM dbo.correos_b2c WHERE asunto LIKE @ASUNTO AND mensaje LIKE @TEXTO", con)
             cmd.Parameters.AddWithValue("@ASUNTO", "%" & asunto & "%")
             cmd.Parameters.AddWithValue("@TEXTO", "%" & texto & "%")
