@@ -17,7 +17,7 @@ Public Class login
         Dim sEmpresa As String
         Dim sRepLegal As String
 
-        dt_con = objRequest.ListarUserClCorp(inpEmailID.Value, inpmstryID.Value, 1)
+        dt_con = objRequest.ListarUserClCorp(inpEmailID.Value, inpmstryID.Value, LIST_USERS.Unico)
 
 
         If dt_con IsNot Nothing Then

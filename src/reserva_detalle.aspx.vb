@@ -114,7 +114,7 @@ Public Class reserva_detalle
                         'Envio un correo de creacion
                         bitboolresAddPrpst = objFuntion.Enviar_Correo(intIdSolicitud,
                                                                       Session("_ses_userEmail1".ToString),
-                                                                      2, "Recibida", Nothing, Nothing)
+                                                                      TIPO_MAIL.CAMBIO_STATUS_SOLCT, "Recibida", Nothing, Nothing)
 
                         Response.Redirect("~/Servicios/Hoteles/reserva_detalle.aspx?id=" & intIdSolicitud)
 

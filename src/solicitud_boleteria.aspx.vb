@@ -201,47 +201,47 @@ Public Class solicitud1
             Dim strRegistro As String = Session("_ses_userRegistro")
             Dim strAsientos As String = Nothing
             If intTypeID = 0 Or intTypeID = Nothing Then
-                FillAlerts(1, "Debe seleccionar el tipo de vuelo.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Debe seleccionar el tipo de vuelo.")
                 Exit Sub
             End If
 
             If intOrgnID = Nothing OrElse intOrgnID = 0 Then
-                FillAlerts(1, "Debe seleccionar el lugar de origen.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Debe seleccionar el lugar de origen.")
                 Exit Sub
             End If
 
             If intDstnoID = Nothing OrElse intDstnoID = 0 Then
-                FillAlerts(1, "Debe seleccionar el lugar de destino.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Debe seleccionar el lugar de destino.")
                 Exit Sub
             End If
 
             If intOrgnID = intDstnoID Then
-                FillAlerts(1, "El origen y el destino no pueden ser el mismo.")
+                FillAlerts(TIPO_ALERTS.FALLA, "El origen y el destino no pueden ser el mismo.")
                 Exit Sub
             End If
 
             If inpIdaVltaNacID.Checked = True Then
                 If fecIda = "" Or fecIda = Nothing Then
-                    FillAlerts(1, "Debe seleccionar una fecha de ida.")
+                    FillAlerts(TIPO_ALERTS.FALLA, "Debe seleccionar una fecha de ida.")
                     Exit Sub
                 End If
                 If fecVlta = "" Or fecVlta = Nothing Then
-                    FillAlerts(1, "Debe seleccionar una fecha de regreso.")
+                    FillAlerts(TIPO_ALERTS.FALLA, "Debe seleccionar una fecha de regreso.")
                     Exit Sub
                 End If
                 If CDate(fecVlta) < CDate(fecIda) Then
-                    FillAlerts(1, "La fecha de vuelta no puede ser anterior a la fecha de ida.")
+                    FillAlerts(TIPO_ALERTS.FALLA, "La fecha de vuelta no puede ser anterior a la fecha de ida.")
                     Exit Sub
                 End If
             End If
 
             If fecIda = "" Or fecIda = Nothing Then
-                FillAlerts(1, "Debe seleccionar una fecha de ida.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Debe seleccionar una fecha de ida.")
                 Exit Sub
             End If
 
             If intIdUser = Nothing Or intIdUser = 0 Then
-                FillAlerts(1, "No se obtuvo la información del solicitante. Por favor contacte al administador del sistema.")
+                FillAlerts(TIPO_ALERTS.FALLA, "No se obtuvo la información del solicitante. Por favor contacte al administador del sistema.")
                 Exit Sub
             Else
                 strAdcModels = Cargar_Adicionales(intCantAdcID)
@@ -249,7 +249,7 @@ Public Class solicitud1
             End If
 
             If strPaxCodigos = "" Or strPaxCodigos = Nothing Then
-                FillAlerts(1, "No se registraron los pasajeros asociados a la solicitud. Por favor contacte al administrador del sistema.")
+                FillAlerts(TIPO_ALERTS.FALLA, "No se registraron los pasajeros asociados a la solicitud. Por favor contacte al administrador del sistema.")
                 Exit Sub
             Else
                 strAsientos = Cargar_AsientosxPasajeros()
@@ -265,18 +265,18 @@ Public Class solicitud1
 
             If intReturnReg = 0 Then
                 If CInt(strLastID) > 0 Then
-                    EnviarCorreo(strLastID, 3, "BOLETO")
+                    EnviarCorreo(strLastID, TIPO_MAIL.REG_SOLCT, "BOLETO")
                     Response.Redirect("solicitud_confirm.aspx?is=" & strLastID)
                 Else
-                    EnviarCorreo(strLastID, 3, "BOLETO")
-                    FillAlerts(4, "Registro exitoso")
+                    EnviarCorreo(strLastID, TIPO_MAIL.REG_SOLCT, "BOLETO")
+                    FillAlerts(TIPO_ALERTS.EXITO, "Registro exitoso")
                 End If
             Else
-                FillAlerts(1, "Hubo un error en el registro de la solicitud. Por favor contacte al administrador del sistema.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Hubo un error en el registro de la solicitud. Por favor contacte al administrador del sistema.")
                 Exit Sub
             End If
         Catch ex As Exception
-            FillAlerts(1, "Hubo un error en el registro de la solicitud. Por favor contacte al administrador del sistema.")
+            FillAlerts(TIPO_ALERTS.FALLA, "Hubo un error en el registro de la solicitud. Por favor contacte al administrador del sistema.")
             Exit Sub
         End Try
     End Sub

@@ -99,7 +99,7 @@ Public Class solicitud_detalle
                         If Estado = "Enviada" Then
                             estadoSolicitud_detalle = objRequest.Actualizar_Solicitud(id_Solicitud, 2, id_Usuario, Nothing)
                             If estadoSolicitud_detalle >= 0 Then
-                                valor = objFuntion.Enviar_Correo(id_Solicitud, Session("_ses_userEmail1".ToString), 2, "Recibida", Nothing, Nothing)
+                                valor = objFuntion.Enviar_Correo(id_Solicitud, Session("_ses_userEmail1".ToString), TIPO_MAIL.CAMBIO_STATUS_SOLCT, "Recibida", Nothing, Nothing)
                                 Response.Redirect("~/Servicios/Boleteria/solicitud_detalle.aspx?id=" & id_Solicitud)
                             Else
                             End If

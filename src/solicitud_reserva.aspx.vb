@@ -506,27 +506,27 @@ Public Class solicitud_reserva
             strObservaciones = txtObservacionesID.InnerText
 
             If strIDCorp = 0 Then
-                FillAlerts(1, "No se obtuvo la información de la corporativa. Por favor contacte al administrador del sistema.")
+                FillAlerts(TIPO_ALERTS.FALLA, "No se obtuvo la información de la corporativa. Por favor contacte al administrador del sistema.")
                 Exit Sub
             End If
 
             If chkIntrnalID.Checked = False And chkNcnalID.Checked = False Then
-                FillAlerts(1, "Debe seleccionar el tipo de Hospedaje.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Debe seleccionar el tipo de Hospedaje.")
                 Exit Sub
             End If
 
             If lstCiudadxHotelID.SelectedValue = Nothing Or lstCiudadxHotelID.SelectedValue = "" Then
-                FillAlerts(1, "Debe seleccionar la ciudad destino.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Debe seleccionar la ciudad destino.")
                 Exit Sub
             End If
 
             If date_from.Value = "" Or date_from.Value = Nothing Then
-                FillAlerts(1, "Debe llenar el checkin.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Debe llenar el checkin.")
                 Exit Sub
             End If
 
             If date_to.Value = "" Or date_to.Value = Nothing Then
-                FillAlerts(1, "Debe llenar el checkOut.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Debe llenar el checkOut.")
                 Exit Sub
             End If
 
@@ -535,7 +535,7 @@ Public Class solicitud_reserva
             ' and shows the generic error. A check-in on the same day as the check-out passes,
             ' because only a strictly later check-in is rejected.
             If CDate(date_from.Value) > CDate(date_to.Value) Then
-                FillAlerts(1, "La fecha checkin no puede ser mayor a la fecha checkout.")
+                FillAlerts(TIPO_ALERTS.FALLA, "La fecha checkin no puede ser mayor a la fecha checkout.")
                 Exit Sub
             End If
 
@@ -544,12 +544,12 @@ Public Class solicitud_reserva
             strHuesped = Cargar_Huespedes(intIDClnt)
 
             If strHuesped = "" Or strHuesped = Nothing Then
-                FillAlerts(1, "Hubo un problema cargando los huéspedes. Por favor contacte al administrador del sistema.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Hubo un problema cargando los huéspedes. Por favor contacte al administrador del sistema.")
                 Exit Sub
             End If
 
             If intIDClnt = 0 Then
-                FillAlerts(1, "Hubo un problema cargando los huéspedes. Por favor contacte al administrador del sistema.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Hubo un problema cargando los huéspedes. Por favor contacte al administrador del sistema.")
                 Exit Sub
             End If
 
@@ -566,19 +566,19 @@ Public Class solicitud_reserva
                 If CInt(intResult) > 0 Then
                     ' The email goes out before Response.Redirect, because the redirect ends the
                     ' request.
-                    EnviarCorreo(intResult, 3, "Hospedaje")
+                    EnviarCorreo(intResult, TIPO_MAIL.REG_SOLCT, "Hospedaje")
                     Response.Redirect("reserva_confirm.aspx?is=" & intResult)
                 Else
-                    EnviarCorreo(intResult, 3, "Hospedaje")
-                    FillAlerts(4, "Registro exitoso")
+                    EnviarCorreo(intResult, TIPO_MAIL.REG_SOLCT, "Hospedaje")
+                    FillAlerts(TIPO_ALERTS.EXITO, "Registro exitoso")
                 End If
             Else
-                FillAlerts(1, "Hubo un error en el registro de la solicitud. Por favor contacte al administrador del sistema.")
+                FillAlerts(TIPO_ALERTS.FALLA, "Hubo un error en el registro de la solicitud. Por favor contacte al administrador del sistema.")
                 Exit Sub
             End If
 
         Catch ex As Exception
-            FillAlerts(1, "Hubo un error en el registro de la solicitud. Por favor contacte al administrador del sistema.")
+            FillAlerts(TIPO_ALERTS.FALLA, "Hubo un error en el registro de la solicitud. Por favor contacte al administrador del sistema.")
         End Try
     End Sub
 
