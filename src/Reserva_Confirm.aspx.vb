@@ -63,7 +63,7 @@ Public Class reserva_confirm
                 fecha_ckin = IIf(Dt_Sol_Htl.Rows(0).Item(15) Is DBNull.Value, "N/A", Dt_Sol_Htl.Rows(0).Item(15))
                 fecha_ckout = IIf(Dt_Sol_Htl.Rows(0).Item(16) Is DBNull.Value, "N/A", Dt_Sol_Htl.Rows(0).Item(16))
                 cantHbtcs = IIf(Dt_Sol_Htl.Rows(0).Item(20) Is DBNull.Value, 0, Dt_Sol_Htl.Rows(0).Item(20))
-                lbl_corpNameID.InnerText = IIf(Session("_ses_userCorp".ToString) = "", "Empresa", Session("_ses_userCorp".ToString))
+                lbl_corpNameID.InnerText = IIf(Session("_ses_userCorp") = "", "Empresa", Session("_ses_userCorp"))
 
                 usrCorp = IIf(Dt_Sol_Htl.Rows(0).Item(27) Is DBNull.Value, 0, Dt_Sol_Htl.Rows(0).Item(27))
                 If bit_nal = True Then

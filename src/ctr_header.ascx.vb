@@ -22,7 +22,7 @@ Public Class ctr_header
     Public Sub Carga_Variables()
 
         Dim userNameHead As String = Nothing
-        userNameHead = CType(Session("_ses_userFullName".ToString), String)
+        userNameHead = CType(Session("_ses_userFullName"), String)
         lnk_headUserNameID.InnerText = userNameHead
 
     End Sub

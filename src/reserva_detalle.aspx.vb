@@ -57,7 +57,7 @@ Public Class reserva_detalle
         If Request.QueryString("id") = Nothing Then Return
 
         intIdSolicitud = Request.QueryString("id")
-        intIdUse = Session("_ses_userId".ToString)
+        intIdUse = Session("_ses_userId")
 
 
         'se invoca al metodo que consulta la solicitud (Tkt)
@@ -113,7 +113,7 @@ Public Class reserva_detalle
                     If intCodRpstaSolct >= 0 Then
                         'Envio un correo de creacion
                         bitboolresAddPrpst = objFuntion.Enviar_Correo(intIdSolicitud,
-                                                                      Session("_ses_userEmail1".ToString),
+                                                                      Session("_ses_userEmail1"),
                                                                       TIPO_MAIL.CAMBIO_STATUS_SOLCT, "Recibida", Nothing, Nothing)
 
                         Response.Redirect("~/Servicios/Hoteles/reserva_detalle.aspx?id=" & intIdSolicitud)

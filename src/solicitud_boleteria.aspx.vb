@@ -42,7 +42,7 @@ Public Class solicitud1
 
     Sub Cargar_InfoSolicitanteCorp()
         Dim strNombre As String = Nothing
-        strNombre = Session("_ses_userFullName".ToString()).ToString()
+        strNombre = Session("_ses_userFullName").ToString()
         lnk_SolicitanteCorpID.InnerText = IIf(strNombre = "" Or strNombre = Nothing, "N/A", strNombre)
     End Sub
 
@@ -311,7 +311,7 @@ Public Class solicitud1
 
             Dim dtCurrentTable As DataTable = CType(ViewState("CurrentTable"), DataTable)
             Dim drCurrentRow As DataRow = Nothing
-            Dim rowIndex As Integer = Convert.ToInt32(e.RowIndex)
+            Dim rowIndex As Integer = e.RowIndex
             If (dtCurrentTable.Rows.Count > 1) Then
                 dtCurrentTable.Rows.Remove(dtCurrentTable.Rows(rowIndex))
                 drCurrentRow = dtCurrentTable.NewRow()
@@ -644,7 +644,7 @@ Public Class solicitud1
                                             strUserMailTo,
                                             intTipoMail,
                                             Nothing,
-                                            Session("_ses_userFullName".ToString()).ToString(),
+                                            Session("_ses_userFullName").ToString(),
                                             strTipoSolctd)
     End Sub
 

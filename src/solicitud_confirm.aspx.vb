@@ -84,7 +84,7 @@ Public Class solicitud_confirm
                     lblLaID.InnerText = la
                     lblMotivoID.InnerText = midot
                     lnk_solicitanteCorpID.InnerText = solicitante_nombres
-                    lbl_corpNameID.InnerText = IIf(Session("_ses_userCorp".ToString) = "", "Empresa", Session("_ses_userCorp".ToString))
+                    lbl_corpNameID.InnerText = IIf(Session("_ses_userCorp") = "", "Empresa", Session("_ses_userCorp"))
 
                     If tipo = True Then
                         lblTipoID.InnerText = "Nacional"

@@ -55,7 +55,7 @@ Public Class solicitud_detalle
             If Me.Request.QueryString("id") = Nothing Then
             Else
                 id_Solicitud = Me.Request.QueryString("id")
-                id_Usuario = Session("_ses_userId".ToString())
+                id_Usuario = Session("_ses_userId")
                 Dim dtData As DataTable = Nothing
                 dtData = objRequest.Listar_SolctdTkt(id_Solicitud)
                 If Not (dtData Is Nothing) Then
@@ -99,7 +99,7 @@ Public Class solicitud_detalle
                         If Estado = "Enviada" Then
                             estadoSolicitud_detalle = objRequest.Actualizar_Solicitud(id_Solicitud, 2, id_Usuario, Nothing)
                             If estadoSolicitud_detalle >= 0 Then
-                                valor = objFuntion.Enviar_Correo(id_Solicitud, Session("_ses_userEmail1".ToString), TIPO_MAIL.CAMBIO_STATUS_SOLCT, "Recibida", Nothing, Nothing)
+                                valor = objFuntion.Enviar_Correo(id_Solicitud, Session("_ses_userEmail1"), TIPO_MAIL.CAMBIO_STATUS_SOLCT, "Recibida", Nothing, Nothing)
                                 Response.Redirect("~/Servicios/Boleteria/solicitud_detalle.aspx?id=" & id_Solicitud)
                             Else
                             End If

@@ -50,7 +50,7 @@ Public Class solicitud_reserva
         Dim strAliasCorp As String = Nothing
 
         ' This requires _ses_userFullName in session, because ToString on a missing item throws.
-        strAliasCorp = Session.Item("_ses_userFullName".ToString).ToString
+        strAliasCorp = Session.Item("_ses_userFullName").ToString
 
         ' An empty name falls back to "N/A".
         lnk_SolicitanteCorpID.InnerText = IIf(strAliasCorp = "" Or strAliasCorp = Nothing, "N/A", strAliasCorp)
@@ -326,7 +326,7 @@ Public Class solicitud_reserva
             Dim dt As DataTable = DirectCast(ViewState("CurrentTable"), DataTable)
             dr = Nothing
 
-            rowIndex = Convert.ToInt32(e.RowIndex)
+            rowIndex = e.RowIndex
             ' The last remaining row is never deleted, so the grid always keeps at least one guest
             ' row.
             If dt.Rows.Count > 1 Then
@@ -692,7 +692,7 @@ Public Class solicitud_reserva
         strAsunto = "Sistema de Servicios QVTA - Registro de solicitud Hospedaje"
 
         ' This requires _ses_userFullName in session, because ToString on a missing item throws.
-        bitEnviado = objFuntions.Enviar_Correo(idSolicitud, strMailST, intTipoMail, Nothing, Session.Item("_ses_userFullName".ToString).ToString, strTipoSolctd)
+        bitEnviado = objFuntions.Enviar_Correo(idSolicitud, strMailST, intTipoMail, Nothing, Session.Item("_ses_userFullName").ToString, strTipoSolctd)
 
     End Sub
 
