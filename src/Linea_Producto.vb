@@ -55,7 +55,6 @@ Public Class Linea_Producto
     End Sub
 
     Public Function listarLineaProducto(Optional Activos As Integer = 0) As List(Of Linea_Producto)
-        Dim dt_Lista As Data.DataTable = New Data.DataTable
         Dim listLineaProducto As New List(Of Linea_Producto)
         Dim sqlcmd As SqlCommand = New SqlCommand("sp_ListLineaProducto_QV")
         Dim dr As SqlDataReader = Nothing

@@ -65,7 +65,6 @@ Public Class Request
     Public Function listarCiudadxHotel(Optional bitCiudadxHotel As Boolean = True, Optional bitNacional As Boolean = False, Optional bitInternacional As Boolean = False) As DataTable
         Dim objCiudad As New DataTable
         Dim cmd As New SqlCommand("sp_ListHoteles")
-        Dim dr As SqlDataReader = Nothing
         Try
             cmd.CommandType = CommandType.StoredProcedure
             '------------------------------------
@@ -121,7 +120,6 @@ Public Class Request
                                             Optional bitIdaVuelta As Boolean = False) As Integer
         Dim intError As Integer = 0
         Dim cmd As New SqlCommand("sp_RegistroSolicitudCorp")
-        Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
@@ -156,7 +154,6 @@ Public Class Request
     Public Function Registrar_UserB2C(ByVal emailClnt As String, strClave As String, Optional Registro As String = Nothing) As Integer
         Dim intError As Integer = -1
         Dim cmd As New SqlCommand("sp_RegistrarUserB2C")
-        Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
@@ -221,9 +218,7 @@ Public Class Request
                                             Optional strGroupAsientoxPax As String = Nothing) As Integer
 
         Dim intError As Integer = 0
-        Dim intSolctdReg As Integer = 0
         Dim cmd As New SqlCommand("sp_RegistrarSolicitudTKT")
-        Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
@@ -253,8 +248,7 @@ Public Class Request
             cmd.Parameters("@ID_SOLICITUDREG").Direction = ParameterDirection.Output
             cmd.ExecuteNonQuery()
             intError = cmd.Parameters("@INT_ERRORTKT").Value
-            intSolctdReg = cmd.Parameters("@ID_SOLICITUDREG").Value
-            intSolctd = intSolctdReg
+            intSolctd = cmd.Parameters("@ID_SOLICITUDREG").Value
         Catch ex As Exception
             cmd.Connection.Close()
             Return -1
@@ -342,7 +336,6 @@ Public Class Request
                                   strMensaje As String, strSubject As String) As Integer
         Dim intError As Integer = -1
         Dim cmd As New SqlCommand("sp_B2C_EnviarCorreo")
-        Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
@@ -464,9 +457,7 @@ Public Class Request
                                             Optional strGroupAdc As String = Nothing, _
                                             Optional strCiudad As String = Nothing) As Integer
         Dim intError As Integer = 0
-        Dim intSolctdReg As Integer = 0
         Dim cmd As New SqlCommand("sp_Htl_RegistroReserva")
-        Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)
@@ -492,8 +483,7 @@ Public Class Request
             cmd.Parameters("@ID_SOLICITUDREG").Direction = ParameterDirection.Output
             cmd.ExecuteNonQuery()
             intError = cmd.Parameters("@INT_ERROR").Value
-            intSolctdReg = cmd.Parameters("@ID_SOLICITUDREG").Value
-            intSolctd = intSolctdReg
+            intSolctd = cmd.Parameters("@ID_SOLICITUDREG").Value
         Catch ex As Exception
             cmd.Connection.Close()
             Return -1
@@ -545,7 +535,6 @@ Public Class Request
                                          Optional intUserCorp As Integer = 0) As Integer
         Dim intError As Integer = -1
         Dim cmd As New SqlCommand("sp_ActualizarSolicitud")
-        Dim p As New SqlParameter
         Try
             cmd.CommandType = CommandType.StoredProcedure
             cmd.Connection = New SqlConnection(ConfigurationManager.ConnectionStrings("db01").ConnectionString)

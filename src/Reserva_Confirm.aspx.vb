@@ -31,10 +31,8 @@ Public Class reserva_confirm
     Public Sub Cargar_InfoSolicitud()
 
         Dim sol_id As Integer = 0
-        Dim i As Integer = 0
         Dim bit_nal As Boolean = False
         Dim bit_intnal As Boolean = False
-        Dim corpName As String = Nothing
         Dim dst_name As String = Nothing
         Dim ht_name As String = Nothing
         Dim fecha_slctd As String = Nothing
@@ -94,7 +92,6 @@ Public Class reserva_confirm
         Dim myHTML As String = Nothing
         Dim mySecHTML As String = Nothing
         Dim usrFullName As String = Nothing
-        Dim usrPaxType As String = Nothing
         Dim usrPhn As String = Nothing
 
         If Request.QueryString("is") = "" Then
@@ -109,7 +106,6 @@ Public Class reserva_confirm
                         i = i + 1
                         usrFullName = Dst_Hspds.Rows(j - 1).Item(3).ToString & " " & Dst_Hspds.Rows(j - 1).Item(4).ToString
                         usrPhn = IIf(Dst_Hspds.Rows(j - 1).Item(5) Is DBNull.Value, "N/A", Dst_Hspds.Rows(j - 1).Item(5).ToString)
-                        usrPaxType = IIf(Dst_Hspds.Rows(j - 1).Item(7) Is DBNull.Value, "N/A", Dst_Hspds.Rows(j - 1).Item(7).ToString)
                         mySecHTML = mySecHTML & "<div class='col-sms-6 col-sm-6 col-lg-3' style='display: inline-table;'>" & _
                                                 "<div class='icon-box iconPax'>" & _
                                                 "<i class='soap-icon-user circle skin-color' style='margin-bottom: 10px;font-size: 1.3333em;'></i>" & _

@@ -55,7 +55,6 @@ Public Class Solicitudes_Estatus
     End Sub
 
     Public Function listarEstatusSolctd(Optional Activos As Integer = 0) As List(Of Solicitudes_Estatus)
-        Dim dt_Lista As Data.DataTable = New Data.DataTable
         Dim _listEstatusSolctd As New List(Of Solicitudes_Estatus)
         Dim sqlcmd As SqlCommand = New SqlCommand("sp_ListEstatusSolctd_QV")
         Dim dr As SqlDataReader = Nothing

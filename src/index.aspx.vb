@@ -272,8 +272,6 @@ Public Class index
 
     Function Registrar_Solicitud()
         Dim intVl As Integer = 1
-        Dim chkNcnalIDVl As Boolean = chkNcnalID.Checked
-        Dim chkIntrnalIDVl As Boolean = chkIntrnalID.Checked
         Dim inpIdaIDVl As Boolean = inpIdaID.Checked
         Dim inpIdaVltaIDVl As Boolean = inpIdaVltaID.Checked
 
@@ -283,25 +281,9 @@ Public Class index
         Dim lstCiudadDestinoIDVl As Integer = lstCiudadDestinoID.SelectedValue
         Dim date_vueloVl As String = date_vuelo.Value
         Dim date_vueloVueltaIDVl As String = date_vueloVueltaID.Value
-        Dim txtObsvFlightIDVl As String = txtObsvFlightID.Value
 
         Dim lstClaseIDVl As Integer = lstClaseID.SelectedValue
         Dim lstLaIDVl As Integer = lstLaID.SelectedValue
-
-
-        Dim chkAdcAlmzIDVl As Boolean = chkAdcAlmzID.Checked
-        Dim chkAdcAlqVhclIDVl As Boolean = chkAdcAlqVhclID.Checked
-        Dim chkAdcAstncIDVl As Boolean = chkAdcAstncID.Checked
-        Dim chkAdcBbdAlchIDVl As Boolean = chkAdcBbdAlchID.Checked
-        Dim chkAdcCenaIDVl As Boolean = chkAdcCenaID.Checked
-        Dim chkAdcDsynoIDVl As Boolean = chkAdcDsynoID.Checked
-        Dim chkAdcHotelIDVl As Boolean = chkAdcHotelID.Checked
-        Dim chkAdcLvndIDVl As Boolean = chkAdcLvndID.Checked
-        Dim chkAdcLlmInterIDVl As Boolean = chkAdcLlmInterID.Checked
-        Dim chkAdcLlmLocIDVl As Boolean = chkAdcLlmLocID.Checked
-        Dim chkAdcLlmNacIDVl As Boolean = chkAdcLlmNacID.Checked
-        Dim chkAdcMiniBarIDVl As Boolean = chkAdcMiniBarID.Checked
-        Dim chkAdcTrasladoIDVl As Boolean = chkAdcTrasladoID.Checked
 
         ' Airline comes before class in this call, the reverse of the declarations above; both are
         ' Integer, so swapping them would store each in the other's field without an error.

@@ -48,7 +48,6 @@ Public Class reserva_detalle
         Dim str_estSolct As String = Nothing
         Dim str_ObservHtl As String = Nothing
         Dim str_CorpNme As String = Nothing
-        Dim intAproveUse As Integer = 0
         Dim intIdUse As Integer = 0
         Dim bitboolresAddPrpst As Boolean = False
 

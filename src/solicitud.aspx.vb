@@ -18,10 +18,6 @@ Public Class solicitud
         chkNacFligthID.Checked = True
 
         LlenarGrvPaxCorp()
-        Dim cntLabels As New Collection
-        Dim lstLabels As List(Of Web.UI.LiteralControl)
-        lstLabels = New List(Of Web.UI.LiteralControl)
-        lstLabels.AddRange(pnlLiAdicID.Controls.OfType(Of Web.UI.LiteralControl))
 
     End Sub
     Sub ListarAeropuertos(Optional intTipo As Integer = 0)

@@ -166,7 +166,6 @@ Public Class solicitud1
         grvPaxID.DataBind()
 
         Dim objClientes As New Clientes()
-        Dim dtDataPax As New DataTable
 
         Try
             grvPaxID.DataSource = objClientes.listarClientes(0, 0)
@@ -335,7 +334,6 @@ Public Class solicitud1
     End Sub
 
     Private Sub FirstGridViewRow()
-        Dim intRowCount As Integer = 0
         Dim dt As New DataTable
         Dim dr As DataRow = Nothing
         dt.Columns.Add(New DataColumn("RowNumber", GetType(String)))
@@ -540,7 +538,6 @@ Public Class solicitud1
         Dim rowIndex As Integer = 0
         If (ViewState("CurrentTable") IsNot Nothing) Then
             Dim dt As DataTable = CType(ViewState("CurrentTable"), DataTable)
-            Dim drCurrentRow As DataRow = Nothing
             If (dt.Rows.Count > 0) Then
                 intCantidadPax = dt.Rows.Count
                 For i As Integer = 1 To dt.Rows.Count
@@ -602,7 +599,6 @@ Public Class solicitud1
         Dim rowIndex As Integer = 0
         If (ViewState("CurrentTable") IsNot Nothing) Then
             Dim dtCurrentTable As DataTable = CType(ViewState("CurrentTable"), DataTable)
-            Dim drCurrentRow As DataRow = Nothing
             If (dtCurrentTable.Rows.Count > 0) Then
                 For i As Integer = 1 To dtCurrentTable.Rows.Count
                     Dim lstPaxID As DropDownList = DirectCast(grvPaxID.Rows(rowIndex).Cells(1).FindControl("lstPaxID"), DropDownList)
@@ -627,8 +623,6 @@ Public Class solicitud1
 #End Region
 
     Sub EnviarCorreo(idSolicitud As String, intTipoMail As Integer, Optional strTipoSolctd As String = Nothing)
-        Dim intSendMail As Integer = -1
-        Dim strUserMails As String = Nothing
         Dim strUserMailsCC As String = Nothing
         Dim strUserMailFR As String = Nothing
         Dim strUserMailTo As String = Nothing

@@ -33,8 +33,6 @@ Public Class solicitud_detalle
         Dim id_SolicitudTkt As Integer = 0
         Dim id_Solicitud As Integer = 0
         Dim NomMotivo As String = Nothing
-        Dim tipoVuelo As String = Nothing
-        Dim cod_Sap As String = Nothing
         Dim fechSolicitud As String = Nothing
         Dim fechaIda As String = Nothing
         Dim fechaVuelta As String = Nothing
@@ -61,8 +59,6 @@ Public Class solicitud_detalle
                 If Not (dtData Is Nothing) Then
                     If dtData.Rows.Count > 0 Then
                         id_SolicitudTkt = dtData.Rows(0)(2).ToString
-                        tipoVuelo = dtData.Rows(0)(30).ToString
-                        cod_Sap = dtData.Rows(0)(31).ToString
                         nombre_clase = dtData.Rows(0)(29).ToString
                         fechSolicitud = dtData.Rows(0)(38).ToString
                         fechaIda = dtData.Rows(0)(10).ToString
@@ -136,12 +132,10 @@ Public Class solicitud_detalle
     ' PErsonas asginadas por solicitud de boletos
     Public Sub Listar_PaxxSolicitud(ByVal str_IdSolicitud As String)
         Dim dtDAta As DataTable = Nothing
-        Dim idSolicitud As Integer = 0
         Dim nameUser As String = Nothing
         Dim emailUsr As String = Nothing
         Dim cargoUsr As String = Nothing
         Dim codEmpleado As String = Nothing
-        Dim gradoUsr As String = Nothing
 
         dtDAta = objRequest.Listar_PasajerosxSolicitud(str_IdSolicitud)
         If dtDAta.Rows.Count > 0 Then

@@ -164,7 +164,6 @@ Public Class solicitud_reserva
     ''' rows survive postbacks.
     ''' </summary>
     Private Sub FirstGridViewRow()
-        Dim incCiclo As Integer = 0
         Dim dt As New DataTable()
         Dim dr As DataRow = Nothing
         dt.Columns.Add(New DataColumn("RowNumber", GetType(String)))
@@ -594,7 +593,6 @@ Public Class solicitud_reserva
         Dim incCiclo As Integer = 0
         If ViewState("CurrentTable") IsNot Nothing Then
             Dim dtCurrentTable As DataTable = DirectCast(ViewState("CurrentTable"), DataTable)
-            Dim drCurrentRow As DataRow = Nothing
             If dtCurrentTable.Rows.Count > 0 Then
                 intCantRow = dtCurrentTable.Rows.Count
                 For i As Integer = 1 To dtCurrentTable.Rows.Count
@@ -676,12 +674,10 @@ Public Class solicitud_reserva
 
     Public Sub EnviarCorreo(ByVal idSolicitud As String, ByVal intTipoMail As Integer, Optional ByVal strTipoSolctd As String = Nothing)
 
-        Dim objResultDB As Integer = -1
 
         Dim strMailST As String = Nothing
         Dim strMailRT As String = Nothing
         Dim strMailCC As String = Nothing
-        Dim strMailBCC As String = Nothing
         Dim strAsunto As String = Nothing
         Dim bitEnviado As Boolean = False
 
