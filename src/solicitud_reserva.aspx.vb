@@ -472,13 +472,13 @@ Public Class solicitud_reserva
     ''' </summary>
     Public Sub Registro_VerificarDatos()
         Try
-            Dim intIDClnt As Integer = 0
+            Dim intCantHspds As Integer = 0
             Dim intCiclo As Integer = 0
             Dim bitNcnal As Boolean = chkNcnalID.Checked
             Dim bitIntrnal As Boolean = chkIntrnalID.Checked
-            Dim intAsiento As Integer
-            Dim intResult As String
-            Dim intCiudad As String = lstCiudadxHotelID.SelectedValue
+            Dim intReturnReg As Integer
+            Dim strLastID As String
+            Dim strCiudad As String = lstCiudadxHotelID.SelectedValue
             ' Index 0 is the "Seleccione..." placeholder. A hotel is not required here: no
             ' selection is sent as 0.
             Dim intHotel As Integer = IIf(lstHotelxCiudadID.SelectedIndex = 0, 0, lstHotelxCiudadID.SelectedValue)
@@ -486,7 +486,7 @@ Public Class solicitud_reserva
             Dim dtCheckout As String
             Dim strHuesped As String
             Dim strTipoTransaccin As String
-            Dim strIDCorp As Integer
+            Dim intIdCorpID As Integer
             Dim strUsrRegistro As String
             Dim intIdCliente As Integer
             Dim strAdicionales As String
@@ -498,13 +498,13 @@ Public Class solicitud_reserva
             strAdicionales = Nothing
 
             ' A missing corporate id becomes 0 and is rejected by the next check.
-            strIDCorp = IIf(Session.Item("_ses_userIdCorp") = Nothing, 0, Session.Item("_ses_userIdCorp"))
+            intIdCorpID = IIf(Session.Item("_ses_userIdCorp") = Nothing, 0, Session.Item("_ses_userIdCorp"))
             strUsrRegistro = Session.Item("_ses_userRegistro")
             intIdCliente = Session.Item("_ses_userIdCliente")
             strTipoTransaccin = Nothing
             strObservaciones = txtObservacionesID.InnerText
 
-            If strIDCorp = 0 Then
+            If intIdCorpID = 0 Then
                 FillAlerts(TIPO_ALERTS.FALLA, "No se obtuvo la información de la corporativa. Por favor contacte al administrador del sistema.")
                 Exit Sub
             End If
@@ -538,37 +538,37 @@ Public Class solicitud_reserva
                 Exit Sub
             End If
 
-            ' intIDClnt comes back as the guest row count, so the check below on 0 means no guest
+            ' intCantHspds comes back as the guest row count, so the check below on 0 means no guest
             ' rows.
-            strHuesped = Cargar_Huespedes(intIDClnt)
+            strHuesped = Cargar_Huespedes(intCantHspds)
 
             If strHuesped = "" Or strHuesped = Nothing Then
                 FillAlerts(TIPO_ALERTS.FALLA, "Hubo un problema cargando los huéspedes. Por favor contacte al administrador del sistema.")
                 Exit Sub
             End If
 
-            If intIDClnt = 0 Then
+            If intCantHspds = 0 Then
                 FillAlerts(TIPO_ALERTS.FALLA, "Hubo un problema cargando los huéspedes. Por favor contacte al administrador del sistema.")
                 Exit Sub
             End If
 
             strAdicionales = Cargar_Adicionales(intCiclo)
 
-            intAsiento = -1
-            intResult = "0"
-            intAsiento = objRequest.Registrar_Solicitud_HTL(strIDCorp, dtCheckin, dtCheckout, intIDClnt, strHuesped, strUsrRegistro, intIdCliente, intResult,
-                                                            intHotel, bitNcnal, bitIntrnal, strTipoTransaccin, strObservaciones, 0, strAdicionales, intCiudad)
+            intReturnReg = -1
+            strLastID = "0"
+            intReturnReg = objRequest.Registrar_Solicitud_HTL(intIdCorpID, dtCheckin, dtCheckout, intCantHspds, strHuesped, strUsrRegistro, intIdCliente, strLastID,
+                                                              intHotel, bitNcnal, bitIntrnal, strTipoTransaccin, strObservaciones, 0, strAdicionales, strCiudad)
 
-            ' intResult is read after the call as the request id for the email and the
+            ' strLastID is read after the call as the request id for the email and the
             ' confirmation link.
-            If intAsiento >= 0 Then
-                If CInt(intResult) > 0 Then
+            If intReturnReg >= 0 Then
+                If CInt(strLastID) > 0 Then
                     ' The email goes out before Response.Redirect, because the redirect ends the
                     ' request.
-                    EnviarCorreo(intResult, TIPO_MAIL.REG_SOLCT, "Hospedaje")
-                    Response.Redirect("reserva_confirm.aspx?is=" & intResult)
+                    EnviarCorreo(strLastID, TIPO_MAIL.REG_SOLCT, "Hospedaje")
+                    Response.Redirect("reserva_confirm.aspx?is=" & strLastID)
                 Else
-                    EnviarCorreo(intResult, TIPO_MAIL.REG_SOLCT, "Hospedaje")
+                    EnviarCorreo(strLastID, TIPO_MAIL.REG_SOLCT, "Hospedaje")
                     FillAlerts(TIPO_ALERTS.EXITO, "Registro exitoso")
                 End If
             Else
