@@ -38,7 +38,7 @@ Public Class reserva_confirm
         Dim fecha_slctd As String = Nothing
         Dim fecha_ckin As String = Nothing
         Dim fecha_ckout As String = Nothing
-        Dim cantHbtcs As Integer = 0
+        Dim cantHspds As Integer = 0
         Dim usrCorp As String = Nothing
 
         If Request.QueryString("is") = "" Then
@@ -60,7 +60,7 @@ Public Class reserva_confirm
                 fecha_slctd = IIf(Dt_Sol_Htl.Rows(0).Item(30) Is DBNull.Value, "N/A", Dt_Sol_Htl.Rows(0).Item(30))
                 fecha_ckin = IIf(Dt_Sol_Htl.Rows(0).Item(15) Is DBNull.Value, "N/A", Dt_Sol_Htl.Rows(0).Item(15))
                 fecha_ckout = IIf(Dt_Sol_Htl.Rows(0).Item(16) Is DBNull.Value, "N/A", Dt_Sol_Htl.Rows(0).Item(16))
-                cantHbtcs = IIf(Dt_Sol_Htl.Rows(0).Item(20) Is DBNull.Value, 0, Dt_Sol_Htl.Rows(0).Item(20))
+                cantHspds = IIf(Dt_Sol_Htl.Rows(0).Item(20) Is DBNull.Value, 0, Dt_Sol_Htl.Rows(0).Item(20))
                 lbl_corpNameID.InnerText = IIf(Session("_ses_userCorp") = "", "Empresa", Session("_ses_userCorp"))
 
                 usrCorp = IIf(Dt_Sol_Htl.Rows(0).Item(27) Is DBNull.Value, 0, Dt_Sol_Htl.Rows(0).Item(27))
@@ -77,7 +77,7 @@ Public Class reserva_confirm
                 lblFecSlctID.InnerText = fecha_slctd
                 lblChkInID.InnerText = fecha_ckin
                 lblChkOutID.InnerText = fecha_ckout
-                lblCantHspdsID.InnerText = cantHbtcs
+                lblCantHspdsID.InnerText = cantHspds
                 lbl_corpSlctntID.InnerText = usrCorp
             End If
         End If

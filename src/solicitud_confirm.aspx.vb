@@ -48,8 +48,8 @@ Public Class solicitud_confirm
     Sub Cargar_InfoSolicitud()
         Dim solicitud_id As Integer = 0
         Dim usuario_slctte_id As Integer = 0
-        Dim origen, destino, clase, fecha_slctAll, fecha_ida, fecha_vuelta, la, midot As String
-        origen = Nothing : destino = Nothing : clase = Nothing : fecha_slctAll = Nothing : fecha_ida = Nothing : fecha_vuelta = Nothing : la = Nothing : midot = Nothing
+        Dim origen, destino, clase, fecha_slctAll, fecha_ida, fecha_vuelta, la, motivo As String
+        origen = Nothing : destino = Nothing : clase = Nothing : fecha_slctAll = Nothing : fecha_ida = Nothing : fecha_vuelta = Nothing : la = Nothing : motivo = Nothing
         Dim tipo As Boolean = False
         Dim solicitante_nombres As String = Nothing
         If Me.Request.QueryString("is") = Nothing Then
@@ -71,7 +71,7 @@ Public Class solicitud_confirm
                     fecha_ida = CDate(dtSolicitud.Rows(0).Item(10).ToString).ToString("dd/M/yyyy")
                     fecha_vuelta = CDate(dtSolicitud.Rows(0).Item(9).ToString).ToString("dd/M/yyyy")
                     la = dtSolicitud.Rows(0).Item(28).ToString
-                    midot = dtSolicitud.Rows(0).Item(32).ToString
+                    motivo = dtSolicitud.Rows(0).Item(32).ToString
                     tipo = CBool(dtSolicitud.Rows(0).Item(22))
                     solicitante_nombres = dtSolicitud.Rows(0).Item(24).ToString + " " + dtSolicitud.Rows(0).Item(25).ToString
 
@@ -82,7 +82,7 @@ Public Class solicitud_confirm
                     lblFecIdaID.InnerText = fecha_ida
                     lblFecVltaID.InnerText = fecha_vuelta
                     lblLaID.InnerText = la
-                    lblMotivoID.InnerText = midot
+                    lblMotivoID.InnerText = motivo
                     lnk_solicitanteCorpID.InnerText = solicitante_nombres
                     lbl_corpNameID.InnerText = IIf(Session("_ses_userCorp") = "", "Empresa", Session("_ses_userCorp"))
 

@@ -32,12 +32,12 @@ Public Class solicitud_detalle
         Dim id_Usuario As Integer = 0
         Dim id_SolicitudTkt As Integer = 0
         Dim id_Solicitud As Integer = 0
-        Dim NomMotivo As String = Nothing
+        Dim NomAerolinea As String = Nothing
         Dim fechSolicitud As String = Nothing
         Dim fechaIda As String = Nothing
         Dim fechaVuelta As String = Nothing
         Dim Estado As String = Nothing
-        Dim tipoDoc As String = Nothing
+        Dim NomMotivo As String = Nothing
         Dim bit_nacional As Boolean = Nothing
         Dim nbre_usuario As String = Nothing
         Dim bit_ida_vuelta As Boolean = Nothing
@@ -63,8 +63,8 @@ Public Class solicitud_detalle
                         fechSolicitud = dtData.Rows(0)(38).ToString
                         fechaIda = dtData.Rows(0)(10).ToString
                         fechaVuelta = dtData.Rows(0)(9).ToString
-                        NomMotivo = dtData.Rows(0)(28).ToString
-                        tipoDoc = dtData.Rows(0)(32).ToString
+                        NomAerolinea = dtData.Rows(0)(28).ToString
+                        NomMotivo = dtData.Rows(0)(32).ToString
                         bit_nacional = CBool(dtData.Rows(0)(22))
                         nbre_usuario = dtData.Rows(0)(24).ToString & " " & dtData.Rows(0)(25).ToString
                         bit_ida_vuelta = CBool(dtData.Rows(0)(19))
@@ -76,8 +76,8 @@ Public Class solicitud_detalle
 
                         lblClaseID.InnerText = nombre_clase
                         lblFecSolctID.InnerText = fechSolicitud
-                        lblLaID.InnerText = NomMotivo
-                        lblMotivoID.InnerText = tipoDoc
+                        lblLaID.InnerText = NomAerolinea
+                        lblMotivoID.InnerText = NomMotivo
                         lblFec_idaID.InnerText = CDate(fechaIda).ToString("dd/M/yyyy")
                         lblFecIda_idaVltID.InnerText = CDate(fechaIda).ToString("dd/M/yyyy")
                         lblFecVuelta_idaVltID.InnerText = CDate(fechaVuelta).ToString("dd/M/yyyy")
