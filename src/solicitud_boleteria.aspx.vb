@@ -74,7 +74,7 @@ Public Class solicitud1
 
     <System.Web.Services.WebMethod()> _
     Public Shared Function GetAeropuertos(ByVal prefix As String) As String()
-        Dim customers As New List(Of String)
+        Dim aeropuertos As New List(Of String)
         Using conn As New SqlConnection()
             conn.ConnectionString = ConfigurationManager.ConnectionStrings("dbserver-NORTERIO_FV").ConnectionString
             Using cmd As New SqlCommand()
@@ -84,13 +84,13 @@ Public Class solicitud1
                 conn.Open()
                 Using sdr As SqlDataReader = cmd.ExecuteReader()
                     While sdr.Read()
-                        customers.Add(String.Format("{0}-{1}", sdr("Name"), sdr("Id_CodAeropuerto")))
+                        aeropuertos.Add(String.Format("{0}-{1}", sdr("Name"), sdr("Id_CodAeropuerto")))
                     End While
                 End Using
                 conn.Close()
             End Using
         End Using
-        Return customers.ToArray()
+        Return aeropuertos.ToArray()
     End Function
 
     Sub ListarClaseVuelos()

@@ -15,16 +15,16 @@ Public Class test1
         ' Posted values are read by each control's UniqueID, the field name the control renders,
         ' so they hold what the browser sent.
         Dim name As String = Request.Form(txtSearch.UniqueID)
-        Dim customerId As String = Request.Form(hfCustomerId.UniqueID)
+        Dim aeropuertoId As String = Request.Form(hfCustomerId.UniqueID)
         ' JavaScriptStringEncode stops quotes or backslashes in the posted values from ending the
         ' single-quoted alert string. The \n stays a JavaScript line break.
-        ClientScript.RegisterStartupScript(Me.GetType(), "alert", "alert('Name: " & System.Web.HttpUtility.JavaScriptStringEncode(name) & "\nID: " & System.Web.HttpUtility.JavaScriptStringEncode(customerId) & "');", True)
+        ClientScript.RegisterStartupScript(Me.GetType(), "alert", "alert('Name: " & System.Web.HttpUtility.JavaScriptStringEncode(name) & "\nID: " & System.Web.HttpUtility.JavaScriptStringEncode(aeropuertoId) & "');", True)
 
     End Sub
 
     <WebMethod()> _
     Public Shared Function GetAeropuertos(prefix As String) As String()
-        Dim customers As List(Of String) = New List(Of String)()
+        Dim aeropuertos As List(Of String) = New List(Of String)()
         Using con As New SqlConnection()
             con.ConnectionString = ConfigurationManager.ConnectionStrings("db-server").ConnectionString
             Using cmd As New SqlCommand()
@@ -36,14 +36,14 @@ Public Class test1
                     While sdr.Read()
                         ' Each suggestion is name, hyphen, ID: the name "A B, C" with ID 7 gives
                         ' "A B, C-7".
-                        customers.Add(String.Format("{0}-{1}", sdr("Name"), sdr("Id_CodAeropuerto")))
+                        aeropuertos.Add(String.Format("{0}-{1}", sdr("Name"), sdr("Id_CodAeropuerto")))
                     End While
                 End Using
                 con.Close()
             End Using
         End Using
         ' When no city matches, this returns an empty array, not Nothing.
-        Return customers.ToArray()
+        Return aeropuertos.ToArray()
     End Function
 
 
