@@ -59,28 +59,11 @@ Public Class Clientes
     End Property
 
     ''' <summary>
-    ''' Every parameter is optional, in the order of the client record; the pages pass all 55 or
-    ''' none. Only the values that the pages read are kept.
+    ''' Every parameter is optional: the pages pass none, to call listarClientes, which passes the five
+    ''' values that the pages read.
     ''' </summary>
-    Public Sub New(Optional intId As Integer = 0, Optional strNombre As String = Nothing, Optional strApellido As String = Nothing,
-                   Optional strFullName As String = Nothing, Optional strCedula As String = Nothing, Optional strRif As String = Nothing,
-                   Optional strSexo As String = Nothing, Optional strEstCivil As String = Nothing, Optional strFecNcmnto As String = Nothing,
-                   Optional strDireccion As String = Nothing, Optional strTlf_1 As String = Nothing, Optional strTlf_2 As String = Nothing,
-                   Optional strEmailPers_1 As String = Nothing, Optional strEmailPers_2 As String = Nothing, Optional strCargo As String = Nothing,
-                   Optional strCodDpto As String = Nothing, Optional intIdCorp As Integer = 0, Optional strEmailCorp_1 As String = Nothing,
-                   Optional strEmailCorp_2 As String = Nothing, Optional strCodEmpleado As String = Nothing, Optional strCcEmpleado As String = Nothing,
-                   Optional intIdCC As Integer = 0, Optional intIdTipoClnt As Integer = 0, Optional intIdTipoPax As Integer = 0,
-                   Optional strTipoDoc As String = Nothing, Optional strPasaporte As String = Nothing, Optional strFecVncPpt As String = Nothing,
-                   Optional strObservaciones As String = Nothing, Optional strTrato As String = Nothing, Optional bitAprueba As Boolean = False,
-                   Optional strRegistro As String = Nothing, Optional strFecRegistro As String = Nothing, Optional intIdAprueba As Integer = 0,
-                   Optional strNotas As String = Nothing, Optional bitActivo As Boolean = False, Optional strEditReg As String = Nothing,
-                   Optional strFecEditReg As String = Nothing, Optional strCodFact As String = Nothing, Optional strCorp As String = Nothing,
-                   Optional strCorpRs As String = Nothing, Optional bitTitular As Boolean = False, Optional bitViajero As Boolean = False,
-                   Optional intIdQv As Integer = 0, Optional strAerolineaPref As String = Nothing, Optional strAsientoPref As String = Nothing,
-                   Optional strComidaPref As String = Nothing, Optional strHotelPref As String = Nothing, Optional strMillas As String = Nothing,
-                   Optional strVisa As String = Nothing, Optional strFecVncVisa As String = Nothing, Optional strContactoEmerg As String = Nothing,
-                   Optional strTlfEmerg As String = Nothing, Optional intIdRol As Integer = 0, Optional intIdUserB2C As Integer = 0,
-                   Optional bitUserB2C As Boolean = False)
+    Public Sub New(Optional intId As Integer = 0, Optional strFullName As String = Nothing, Optional strEmailCorp_1 As String = Nothing,
+                   Optional strCodEmpleado As String = Nothing, Optional strCcEmpleado As String = Nothing)
         _id = intId
         _str_fullName = strFullName
         _str_emailCorp_1 = strEmailCorp_1

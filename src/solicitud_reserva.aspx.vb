@@ -355,9 +355,8 @@ Public Class solicitud_reserva
     Protected Sub grvHuespedID_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs)
 
         If (e.Row.RowType = DataControlRowType.DataRow) Then
-            ' The instance exists only to call listarClientes, and the constructor arguments are
-            ' all zero, Nothing or False.
-            Dim objHuespedes As New Clientes(0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, Nothing, Nothing, Nothing, Nothing, 0, 0, 0, Nothing, Nothing, Nothing, Nothing, Nothing, False, Nothing, Nothing, 0, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing, False, False, 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, 0, False)
+            ' The instance exists only to call listarClientes.
+            Dim objHuespedes As New Clientes()
             Dim lstHuesped As List(Of Clientes)
 
             lstHuesped = objHuespedes.listarClientes(Session.Item("_ses_userIdCorp"), 0)
@@ -412,7 +411,7 @@ Public Class solicitud_reserva
         Dim txtCcID As TextBox = DirectCast(objRow.FindControl("txtCcID"), TextBox)
         Dim hdf_idClntID As HiddenField = DirectCast(objRow.FindControl("hdf_idClntID"), HiddenField)
         Dim lstHuesped As List(Of Clientes)
-        Dim objHuespedes As New Clientes(0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, Nothing, Nothing, Nothing, Nothing, 0, 0, 0, Nothing, Nothing, Nothing, Nothing, Nothing, False, Nothing, Nothing, 0, Nothing, False, Nothing, Nothing, Nothing, Nothing, Nothing, False, False, 0, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, 0, False)
+        Dim objHuespedes As New Clientes()
 
         Try
             ' sender.Text is the selected client id. Picking the "Selecciona..." placeholder makes
