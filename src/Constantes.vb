@@ -20,12 +20,12 @@ Module Constantes
     Public Const _emailCopyQv As String = "remitente@correo.example;copia@correo.example"
 
     ''Constantes Session
-    Public Const _ses_userBitLogin As String = "_ses_userBitLogin"
     ''' <summary>
     ''' Each value repeats its constant's name and serves as the session key. Code that stores an
     ''' entry and code that reads it must use the same constant, because a retyped literal that
     ''' differs would find nothing.
     ''' </summary>
+    Public Const _ses_userBitLogin As String = "_ses_userBitLogin"
     Public Const _ses_userActivo As String = "_ses_userActivo"
     Public Const _ses_userCodDpto As String = "_ses_userCodDpto"
     Public Const _ses_userId As String = "_ses_userId"
@@ -94,10 +94,10 @@ Module Constantes
     Public Const _alertLogReg_ErrorG As String = "Se generó un error interno(CB). Por favor contacte al administrador del sistema"
 
     'Alertas Todos los servicios
-    Public Const _alert_Tkt_Tipo As String = "Debe seleccionar el tipo de vuelo."
     ''' <summary>
     ''' These texts are meant to be passed to Alerts, which places them inside HTML alert markup.
     ''' </summary>
+    Public Const _alert_Tkt_Tipo As String = "Debe seleccionar el tipo de vuelo."
     Public Const _alert_Tkt_Origen As String = "Debe seleccionar el lugar de origen."
     Public Const _alert_Tkt_Destino As String = "Debe seleccionar el lugar de destino."
     Public Const _alert_Tkt_Lugar As String = "El origen y el destino no pueden ser el mismo."
@@ -122,11 +122,11 @@ Module Constantes
     Public Const _alert_Htl_Corp As String = "No se obtuvo la información de la corporativa. Por favor contacte al administrador del sistema."
 
     'Enumerados
+    ''' <summary>
+    ''' The values are explicit, so code storing or comparing them as plain integers keeps
+    ''' working if members are reordered.
+    ''' </summary>
     Public Enum LIST_USERS
-        ''' <summary>
-        ''' The values are explicit, so code storing or comparing them as plain integers keeps
-        ''' working if members are reordered.
-        ''' </summary>
         Unico = 1
         Listado = 2
     End Enum
