@@ -13,24 +13,24 @@ Public Class test2
     ''' </summary>
     <WebMethod()>
     Public Shared Function GetCustomers(ByVal prefix As String) As String()
-        Dim CL As New Request
-        CL.ListarTipoAsiento()
+        Dim objRequest As New Request
+        objRequest.ListarTipoAsiento()
         Dim clientes As List(Of String) = New List(Of String)()
-        Using sql As SqlConnection = New SqlConnection()
-            sql.ConnectionString = ConfigurationManager.ConnectionStrings("dbserver-QVTA_FV").ConnectionString
+        Using con As SqlConnection = New SqlConnection()
+            con.ConnectionString = ConfigurationManager.ConnectionStrings("dbserver-QVTA_FV").ConnectionString
             Using cmd As SqlCommand = New SqlCommand()
                 ' Matches cities that start with the prefix. The trailing % is added in SQL, so
                 ' any wildcards the user types still act as patterns.
                 cmd.CommandText = "SELECT *, Ciudad AS Name FROM QVTAG.dbo.QV_Aeropuertos WHERE Nacional = 1 AND Ciudad like @SEARCHTEXT + '%' "
                 cmd.Parameters.AddWithValue("@SEARCHTEXT", prefix)
-                cmd.Connection = sql
-                sql.Open()
+                cmd.Connection = con
+                con.Open()
                 Using sdr As SqlDataReader = cmd.ExecuteReader()
                     While sdr.Read()
                         clientes.Add(String.Format("{0}-{1}", sdr("Name"), sdr("Id_CodAeropuerto")))
                     End While
                 End Using
-                sql.Close()
+                con.Close()
 
 
             End Using
